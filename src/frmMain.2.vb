@@ -1,0 +1,210 @@
+Imports NorthernApex.Logger
+
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+#Region "Scanner"
+
+    Private Sub OnScannerConnectionChanged(ByVal Scanner As NorthernApex.Zebra.BarcodeEngine.scanner,
+                                           ByVal Connected As Boolean)
+        ' Scanner events can arrive off the UI thread. BeginInvoke re-posts this same handler to
+        ' the form's thread without blocking the caller, and the Else branch then runs there.
+        If InvokeRequired Then
+            BeginInvoke(New NorthernApex.Zebra.BarcodeEngine.BarcodeEngine.ScannerConnectionChangeDelegate(
+                      AddressOf OnScannerConnectionChanged), Scanner, Connected)
+        Else
+            Log(LogLevel.INFO, "Scanner {0} with serial number ({1}) and model ({2}) {3}", Scanner.scannerID,
+                Scanner.serialnumber, Scanner.modelnumber, IIf(Connected, "connected.", "disconnected."))
+        End If
+    End Sub
+
+    Protected Sub HandleBarcodeRead(ByVal Barcode As String)
+        ' Scans are ignored unless the screen is in operational mode.
+        If _runMode = RunModes.operational Then
+            ' Only one prefix is stripped, and CS1 is checked before CS0. This lets the item and
+            ' workstation checks below see the bare code.
+            If Barcode.StartsWith(Configuration.Settings.BarcodeMatchCS1) Then
+                Barcode = Barcode.Substring(Configuration.Settings.BarcodeMatchCS1.Length)
+            ElseIf Barcode.StartsWith(Configuration.Settings.BarcodeMatchCS0) Then
+                Barcode = Barcode.Substring(Configuration.Settings.BarcodeMatchCS0.Length)
+            End If
+
+            'First check if this is an item barcode
+            If Barcode.StartsWith(Configuration.Settings.BarcodeMatchItem) Then
+                Select Case tabPages.SelectedTabPageIndex
+                    Case 0
+                        txtItemNumber.Text = Barcode
+                    Case 1
+                        txtTestItemNumber.Text = Barcode
+                End Select
+            End If
+
+            'This is the workstation barcode
+            If Barcode.StartsWith(Configuration.Settings.CT_MAC_ComputerBarcode) Then
+                Select Case tabPages.SelectedTabPageIndex
+                    Case 0
+                        txtComputerBarcode.Text = Barcode
+                End Select
+            End If
+        End If
+    End Sub
+
+#End Region
+
+    Private Sub SetRunMode(ByVal Mode As RunModes)
+        _runMode = Mode
+        ApplyRunMode()
+    End Sub
+
+    ''' <summary>
+    ''' This returns True only when the text has the item prefix, the item is found, and its process
+    ''' code is not DoNotUse. On success it also sets the tag manager's process code.
+    ''' </summary>
+    Protected Function ValidateItemNum(ByVal Ctrl As Control) As Boolean
+        ' The description is cleared first so that a failed lookup leaves no stale text.
+        LocalMessage.Text = Nothing
+        ' Empty text fails silently, with no message box.
+        If String.IsNullOrEmpty(Ctrl.Text) Then Return False
+        Dim strItemNum As String = Ctrl.Text.Trim()
+        If strItemNum.StartsWith(Configuration.Settings.BarcodeMatchItem) Then
+            Dim item As ItemRecord = Nothing
+            If (TryGetItem(strItemNum, item)) Then
+                LocalMessage.Text = GetItemDescription(item)
+                If item.ProcessCode = CabineTRACK.Constants.ProcessCodes.DoNotUse Then
+                    MessageBox.Show(Configuration.Settings.CT_MAC_ItemCode4_1Msg,
+                                    Configuration.Settings.CT_MAC_ItemCode4_2Msg, MessageBoxButtons.OK,
+                                    MessageBoxIcon.Error)
+                    Return False
+                Else
+                    _tagManager.ProcessCode = item.ProcessCode
+                End If
+            Else
+                Return False
+            End If
+        Else
+            Return False
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' This reports False until a printer control exists.
+    ''' </summary>
+    Private ReadOnly Property PrinterIsOpen As Boolean
+
+        Get
+            If _printerControl Is Nothing Then Return False
+            Return _printerControl.IsOpen
+        End Get
+
+    End Property
+
+    Private Sub OnPrinterConnectionChanged(ByVal sender As PrinterControl, ByVal Connected As Boolean)
+        ' Printer callbacks are moved to the UI thread before the status label is touched. The
+        ' caller does not wait for the update.
+        If InvokeRequired Then
+            BeginInvoke(New PrinterControl.ConnectionStatusChangedDelegate(AddressOf OnPrinterConnectionChanged), sender, Connected)
+        Else
+            UpdatePrinterStatus()
+        End If
+    End Sub
+
+    Private Sub OnPrinterUnavailable(ByVal sender As PrinterControl)
+        Throw New NotImplementedException()
+    End Sub
+
+    Private Sub OnLabelPrinted(ByVal sender As PrinterControl, ByVal Success As Boolean, ByVal Information As String)
+        ' PrintRfidTag works with the form, so the print result is handed over to the UI thread
+        ' first.
+        If InvokeRequired Then
+            BeginInvoke(New PrinterControl.LabelPrintedDelegate(AddressOf OnLabelPrinted), sender, Success, Information)
+        Else
+            PrintRfidTag(Success, Information)
+        End If
+    End Sub
+
+    Private Sub OnPrinterStateChanged(ByVal sender As PrinterControl, ByVal NewState As PrinterControl.CtrlState)
+    End Sub
+
+    Private Sub OnPrintClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim item As ItemRecord = Nothing
+
+        Dim found As Boolean = TryGetItem(txtItemNumber.Text, item)
+        _printRun = New PrintRun(item.ItemNumber, item.Description, item.Dimensions, item.OLFPartNumber,
+        GetBooleanFromString(txtComputerBarcode.Text))
+        UpdateControlState()
+
+        _tagManager.ItemNumber = _printRun.ItemNumber
+        btnPrint.Enabled = False
+        btnToggleLevel.Text = Configuration.Settings.ConsoleToggleMiscCaption
+        btnPrintMisc.Enabled = True
+        ' The progress bar is reset and sized to the run quantity before the first job is sent.
+        prgPrintQuantity.Position = 0
+        prgPrintQuantity.Properties.Maximum = _printRun.PrintQuantity
+        lblPrintQuantity.Text = String.Format(Configuration.Settings.ConsoleLabelTextLabel, _printRun.PrintQuantity)
+
+        ' A new run always starts at the Misc level, and its first job goes out at once.
+        _printingLevel = PrintingLevel.Misc
+        SendPrintJob()
+    End Sub
+
+    ''' <summary>
+    ''' Misc to Carton only changes the caption. Carton to Misc sends a job. Any other level does
+    ''' nothing.
+    ''' </summary>
+    Private Sub OnToggleLevelClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Select Case _printingLevel
+            Case PrintingLevel.Misc
+                _printingLevel = PrintingLevel.Carton
+                btnToggleLevel.Text = Configuration.Settings.ConsoleToggleCartonCaption
+            Case PrintingLevel.Carton
+                _printingLevel = PrintingLevel.Misc
+                SendPrintJob()
+                btnToggleLevel.Text = Configuration.Settings.ConsoleToggleMiscCaption
+        End Select
+    End Sub
+
+    Private Sub OnCheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        ApplyPrintingState(True)
+    End Sub
+
+    Private Sub ApplyPrintingState(ByVal isChecked As Boolean)
+        ' Setting Done makes the toggle button inert until the next print run.
+        _printingLevel = PrintingLevel.Done
+        btnPrintMisc.Enabled = False
+        If isChecked Then
+            txtItemNumber.Text = Nothing
+            txtComputerBarcode.Text = Nothing
+        Else
+            btnPrint.Enabled = _formValidator.Validate()
+        End If
+        Dim x As Boolean = txtItemNumber.Focus()
+    End Sub
+
+    Private Sub UpdatePrinterStatus()
+        Dim bOnline As Boolean = False
+        If Not _printerControl Is Nothing Then
+            bOnline = _printerControl.IsOpen
+        End If
+
+        Dim message As String = String.Format(Configuration.Settings.AppPrinterStatusCaption,
+                                              If(bOnline, Configuration.Settings.AppOnlineCaption,
+                                                 Configuration.Settings.AppOfflineCaption))
+        lblPrinterStatus.Text = message
+        lblPrinterStatus.BackColor = If(bOnline, _accentColor, _disconnectedColor)
+    End Sub
+
+    Private Sub UpdateScannerStatus()
+        Dim bOnline As Boolean = False
+        If Not _barcodeEngine Is Nothing Then
+            ' The scanner counts as online when at least one scanner is attached.
+            bOnline = _barcodeEngine.ScannerCount > 0
+        End If
+
+        Dim message As String = String.Format(Configuration.Settings.AppScannerStatusCaption,
+                                              If(bOnline, Configuration.Settings.AppOnlineCaption,
+                                                 Configuration.Settings.AppOfflineCaption))
+        lblScannerStatus.Text = message
+        lblScannerStatus.BackColor = If(bOnline, _accentColor, _disconnectedColor)
+    End Sub
+End Class
