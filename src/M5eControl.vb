@@ -41,6 +41,12 @@ Public Class M5eControl
     Protected mEventQueue As BlockingQueue(Of CtrlEvent)
     Protected mCurrentState As CtrlState
     Protected mIsIdle As Boolean
+    ''' <summary>
+    ''' True from Create or Connect until Disconnect: the controller thread keeps the reader
+    ''' connected, reconnecting whenever the link drops.
+    ''' </summary>
+    Protected mIsOpen As Boolean
+    Protected mDisconnected As AutoResetEvent
 
     Protected mProcessTimeOutTimer As System.Threading.Timer
     Protected mProcessTimeOut_ms As Integer
@@ -109,6 +115,7 @@ Public Class M5eControl
         TagKillFailed
         ProcessTimeout
         GetReaderStatus
+        Disconnect
     End Enum
 
     Public Enum CtrlState
@@ -312,6 +319,51 @@ Public Class M5eControl
 
 #Region "  Public Method Definitions  "
 
+    Public Shared Function Create() As M5eControl
+        Return New M5eControl()
+    End Function
+
+    Protected Sub New()
+        mEventQueue = New BlockingQueue(Of CtrlEvent)()
+        mKillTagEvent = New ManualResetEvent(False)
+        mRecodeTagEvent = New ManualResetEvent(False)
+        mFinishRecodeTagEvent = New ManualResetEvent(False)
+        mWriteTagEvent = New ManualResetEvent(False)
+        mPollReaderEvent = New ManualResetEvent(False)
+        mReadTagStopped = New AutoResetEvent(False)
+        mWriteTagStopped = New AutoResetEvent(False)
+        mKillTagStopped = New AutoResetEvent(False)
+        mDisconnected = New AutoResetEvent(False)
+        ' The timer stays disarmed until a read, write or kill starts.
+        mProcessTimeOutTimer = New System.Threading.Timer(AddressOf ProcessTimeoutCallback, Nothing, Timeout.Infinite, Timeout.Infinite)
+        ' 115200 first: ConnectInit switches a reader found at any other rate to it.
+        BaudRateList = New List(Of Integer) From {115200, 9600, 19200, 38400, 57600, 230400}
+        mWakeupInterval = DEFAULT_WAKEUP_INTERVAL_MS
+        mTxPower_dBm = MaxTxPower_dBm
+        mAntenna = Antennas.IANT_1
+        mIsIdle = True
+        mIsOpen = True
+    End Sub
+
+    Public ReadOnly Property IsOpen As Boolean
+        Get
+            Return mIsOpen
+        End Get
+    End Property
+
+    Public Sub Connect()
+        mIsOpen = True
+    End Sub
+
+    ''' <summary>
+    ''' Closes the reader; waits up to Timeout_ms for the controller thread to have closed it.
+    ''' </summary>
+    Public Function Disconnect(ByVal Timeout_ms As Integer) As Boolean
+        mIsOpen = False
+        mEventQueue.Enqueue(New CtrlEvent(CtrlEventId.Disconnect))
+        Return mDisconnected.WaitOne(Timeout_ms, True)
+    End Function
+
     Public Sub ReadTag()
         ReadTag(500)
     End Sub
@@ -497,8 +549,11 @@ Public Class M5eControl
                                     ProcessM5e_Thread_UnInit()
                                 End If
                         End Select
-                    Else
+                    ElseIf mIsOpen Then
                         ConnectInit()
+                    Else
+                        ' A closed reader keeps its queue until it is connected again.
+                        ThreadExitEvent.WaitOne(ThreadSleep, True)
                     End If
 
                 End If
@@ -609,6 +664,15 @@ Public Class M5eControl
                     SetState(CtrlState.Gen2AutoInventory)
                 End If
                 mKillTagStopped.Set()
+
+            Case CtrlEventId.Disconnect
+                ' A Connect that came after this Disconnect keeps the reader open.
+                If Not mIsOpen Then
+                    mProcessTimeOutTimer.Change(Timeout.Infinite, Timeout.Infinite)
+                    mPollReaderEvent.Reset()
+                    ProcessM5e_Thread_UnInit()
+                End If
+                mDisconnected.Set()
 
             Case CtrlEventId.ProcessTimeout
                 mIsIdle = True

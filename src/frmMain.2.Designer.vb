@@ -8,6 +8,66 @@ Partial Class frmMain
     Private Sub InitializeComponent()
         Me._components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMain))
+        Me.ilIcons = New System.Windows.Forms.ImageList(Me._components)
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.lblVersion = New System.Windows.Forms.Label()
+        Me.lblCurrentShift = New System.Windows.Forms.Label()
+        Me.btnZebraCaptualDataconnection = New System.Windows.Forms.Button()
+        Me.lblBarcodeStatus = New System.Windows.Forms.Label()
+        Me.btnM5eConnection = New System.Windows.Forms.Button()
+        Me.lblReaderStatus = New System.Windows.Forms.Label()
+        Me.btnPrinterConnection = New System.Windows.Forms.Button()
+        Me.lblPrinterStatus = New System.Windows.Forms.Label()
+        Me.btnMenu = New System.Windows.Forms.Button()
+        Me.cmsMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
+        Me.mnuOptions = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSep1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.XtraTabControl1 = New DevExpress.XtraTab.XtraTabControl()
+        Me.tbpPrintLabels = New DevExpress.XtraTab.XtraTabPage()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtPrintItemNumber = New System.Windows.Forms.TextBox()
+        Me.lblPrintItemDescription = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.txtPrintQty = New System.Windows.Forms.TextBox()
+        Me.lblComputerBarcode = New System.Windows.Forms.Label()
+        Me.txtComputerBarcode = New System.Windows.Forms.TextBox()
+        Me.lblSerialNumberManufacturer = New System.Windows.Forms.Label()
+        Me.txtSerialNumberManufacturer = New System.Windows.Forms.TextBox()
+        Me.btnPrintStart = New DevExpress.XtraEditors.SimpleButton()
+        Me.pnlPrintStatus = New System.Windows.Forms.Panel()
+        Me.lblPrintingLabels = New System.Windows.Forms.Label()
+        Me.ProgressBarControl1 = New DevExpress.XtraEditors.ProgressBarControl()
+        Me.btnPrintPause = New DevExpress.XtraEditors.SimpleButton()
+        Me.btnPrintCancel = New DevExpress.XtraEditors.SimpleButton()
+        Me.FullPrintAgainCheck = New System.Windows.Forms.CheckBox()
+        Me.pnlPrintStatusNotification = New System.Windows.Forms.Panel()
+        Me.lblIcon = New System.Windows.Forms.Label()
+        Me.lblPrintStatus = New System.Windows.Forms.Label()
+        Me.btnPrintStatusOK = New DevExpress.XtraEditors.SimpleButton()
+        Me.btnPrintStatusCancel = New DevExpress.XtraEditors.SimpleButton()
+        Me.btnPrintStatusResume = New DevExpress.XtraEditors.SimpleButton()
+        Me.tbpValidationScan = New DevExpress.XtraTab.XtraTabPage()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.txtValidateItemNumber = New System.Windows.Forms.TextBox()
+        Me.lblValidateItemDescription = New System.Windows.Forms.Label()
+        Me.lblFromLabel = New System.Windows.Forms.Label()
+        Me.txtFromLabel = New System.Windows.Forms.TextBox()
+        Me.lblToLabel = New System.Windows.Forms.Label()
+        Me.txtToLabel = New System.Windows.Forms.TextBox()
+        Me.btnValidateTagsStartStop = New System.Windows.Forms.Button()
+        Me.lblScanning = New System.Windows.Forms.Label()
+        Me.lblCurPalletCount = New System.Windows.Forms.Label()
+        Me.pnlObsInfo = New System.Windows.Forms.Panel()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.lblValidatePassCount = New System.Windows.Forms.Label()
+        Me.lblValidateFailCount = New System.Windows.Forms.Label()
+        Me.lblTagData = New System.Windows.Forms.Label()
+        Me.lblValidateFullTagData = New System.Windows.Forms.Label()
+        Me.ppLoading = New DevExpress.XtraWaitForm.ProgressPanel()
+        Me.Timer1 = New System.Windows.Forms.Timer(Me._components)
+        Me.bgwRetrieveRFIDTable = New System.ComponentModel.BackgroundWorker()
         Me.tabMain = New DevExpress.XtraTab.XtraTabControl()
         Me.tabPrinting = New DevExpress.XtraTab.XtraTabPage()
         Me.grpLabel = New DevExpress.XtraEditors.GroupControl()
@@ -150,6 +210,17 @@ Partial Class frmMain
         CType(Me.grpPrintControls, ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.pnlPrinting, ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.vScrollBar, ComponentModel.ISupportInitialize).BeginInit()
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.cmsMenu.SuspendLayout()
+        CType(Me.XtraTabControl1, ComponentModel.ISupportInitialize).BeginInit()
+        Me.XtraTabControl1.SuspendLayout()
+        Me.tbpPrintLabels.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.pnlPrintStatus.SuspendLayout()
+        CType(Me.ProgressBarControl1.Properties, ComponentModel.ISupportInitialize).BeginInit()
+        Me.pnlPrintStatusNotification.SuspendLayout()
+        Me.tbpValidationScan.SuspendLayout()
+        Me.pnlObsInfo.SuspendLayout()
         Me.SuspendLayout()
         '
         'tabMain
@@ -1243,12 +1314,499 @@ Partial Class frmMain
         'scrVerticalScrollbar
         '
         '
+        'ilIcons
+        '
+        Me.ilIcons.ImageSize = New System.Drawing.Size(32, 32)
+        Me.ilIcons.Images.AddRange(Enumerable.Repeat(Of System.Drawing.Image)(New System.Drawing.Bitmap(32, 32), 8).ToArray())
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 9
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 80.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 25.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 30.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 25.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 30.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 25.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 30.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 25.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 80.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.lblVersion, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblCurrentShift, 1, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.btnZebraCaptualDataconnection, 2, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblBarcodeStatus, 3, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.btnM5eConnection, 4, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblReaderStatus, 5, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.btnPrinterConnection, 6, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblPrinterStatus, 7, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.btnMenu, 8, 0)
+        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 1
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(1122, 36)
+        '
+        'lblVersion
+        '
+        Me.lblVersion.BackColor = System.Drawing.Color.Black
+        Me.lblVersion.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblVersion.ForeColor = System.Drawing.Color.White
+        Me.lblVersion.Name = "lblVersion"
+        Me.lblVersion.Text = ""
+        Me.lblVersion.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblCurrentShift
+        '
+        Me.lblCurrentShift.BackColor = System.Drawing.Color.Black
+        Me.lblCurrentShift.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblCurrentShift.ForeColor = System.Drawing.Color.White
+        Me.lblCurrentShift.Name = "lblCurrentShift"
+        Me.lblCurrentShift.Text = ""
+        Me.lblCurrentShift.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'btnZebraCaptualDataconnection
+        '
+        Me.btnZebraCaptualDataconnection.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btnZebraCaptualDataconnection.Name = "btnZebraCaptualDataconnection"
+        '
+        'lblBarcodeStatus
+        '
+        Me.lblBarcodeStatus.BackColor = System.Drawing.Color.Black
+        Me.lblBarcodeStatus.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblBarcodeStatus.ForeColor = System.Drawing.Color.White
+        Me.lblBarcodeStatus.Name = "lblBarcodeStatus"
+        Me.lblBarcodeStatus.Text = ""
+        Me.lblBarcodeStatus.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'btnM5eConnection
+        '
+        Me.btnM5eConnection.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btnM5eConnection.Name = "btnM5eConnection"
+        '
+        'lblReaderStatus
+        '
+        Me.lblReaderStatus.BackColor = System.Drawing.Color.Black
+        Me.lblReaderStatus.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblReaderStatus.ForeColor = System.Drawing.Color.White
+        Me.lblReaderStatus.Name = "lblReaderStatus"
+        Me.lblReaderStatus.Text = ""
+        Me.lblReaderStatus.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'btnPrinterConnection
+        '
+        Me.btnPrinterConnection.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btnPrinterConnection.Name = "btnPrinterConnection"
+        '
+        'lblPrinterStatus
+        '
+        Me.lblPrinterStatus.BackColor = System.Drawing.Color.Black
+        Me.lblPrinterStatus.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblPrinterStatus.ForeColor = System.Drawing.Color.White
+        Me.lblPrinterStatus.Name = "lblPrinterStatus"
+        Me.lblPrinterStatus.Text = ""
+        Me.lblPrinterStatus.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'btnMenu
+        '
+        Me.btnMenu.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btnMenu.Name = "btnMenu"
+        Me.btnMenu.Text = "Menu"
+        AddHandler Me.btnMenu.Click, AddressOf Me.ShowDropDownMenu
+        '
+        'cmsMenu
+        '
+        Me.cmsMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuOptions, Me.mnuSep1, Me.mnuExit})
+        Me.cmsMenu.Name = "cmsMenu"
+        '
+        'mnuOptions
+        '
+        Me.mnuOptions.Name = "mnuOptions"
+        Me.mnuOptions.Text = "Options..."
+        AddHandler Me.mnuOptions.Click, AddressOf Me.ApplySettings
+        '
+        'mnuSep1
+        '
+        Me.mnuSep1.Name = "mnuSep1"
+        '
+        'mnuExit
+        '
+        Me.mnuExit.Name = "mnuExit"
+        Me.mnuExit.Text = "Exit"
+        AddHandler Me.mnuExit.Click, AddressOf Me.OnToolItemClick
+        '
+        'XtraTabControl1
+        '
+        Me.XtraTabControl1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.XtraTabControl1.Name = "XtraTabControl1"
+        Me.XtraTabControl1.Size = New System.Drawing.Size(1122, 430)
+        Me.XtraTabControl1.TabPages.AddRange(New DevExpress.XtraTab.XtraTabPage() {Me.tbpPrintLabels, Me.tbpValidationScan})
+        '
+        'tbpPrintLabels
+        '
+        Me.tbpPrintLabels.Controls.Add(Me.pnlPrintStatusNotification)
+        Me.tbpPrintLabels.Controls.Add(Me.pnlPrintStatus)
+        Me.tbpPrintLabels.Controls.Add(Me.Panel2)
+        Me.tbpPrintLabels.Name = "tbpPrintLabels"
+        Me.tbpPrintLabels.Text = "Print Labels"
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.Label1)
+        Me.Panel2.Controls.Add(Me.txtPrintItemNumber)
+        Me.Panel2.Controls.Add(Me.lblPrintItemDescription)
+        Me.Panel2.Controls.Add(Me.Label2)
+        Me.Panel2.Controls.Add(Me.txtPrintQty)
+        Me.Panel2.Controls.Add(Me.lblComputerBarcode)
+        Me.Panel2.Controls.Add(Me.txtComputerBarcode)
+        Me.Panel2.Controls.Add(Me.lblSerialNumberManufacturer)
+        Me.Panel2.Controls.Add(Me.txtSerialNumberManufacturer)
+        Me.Panel2.Controls.Add(Me.btnPrintStart)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(1114, 125)
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(10, 12)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Text = "Item Number:"
+        '
+        'txtPrintItemNumber
+        '
+        Me.txtPrintItemNumber.Location = New System.Drawing.Point(130, 9)
+        Me.txtPrintItemNumber.Name = "txtPrintItemNumber"
+        Me.txtPrintItemNumber.Size = New System.Drawing.Size(220, 23)
+        '
+        'lblPrintItemDescription
+        '
+        Me.lblPrintItemDescription.Location = New System.Drawing.Point(360, 12)
+        Me.lblPrintItemDescription.Name = "lblPrintItemDescription"
+        Me.lblPrintItemDescription.AutoSize = False
+        Me.lblPrintItemDescription.Size = New System.Drawing.Size(740, 23)
+        Me.lblPrintItemDescription.Text = ""
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(10, 48)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Text = "Quantity:"
+        '
+        'txtPrintQty
+        '
+        Me.txtPrintQty.Location = New System.Drawing.Point(130, 45)
+        Me.txtPrintQty.Name = "txtPrintQty"
+        Me.txtPrintQty.Size = New System.Drawing.Size(80, 23)
+        Me.txtPrintQty.Text = "1"
+        '
+        'lblComputerBarcode
+        '
+        Me.lblComputerBarcode.AutoSize = True
+        Me.lblComputerBarcode.Location = New System.Drawing.Point(230, 48)
+        Me.lblComputerBarcode.Name = "lblComputerBarcode"
+        Me.lblComputerBarcode.Text = "Workstation:"
+        '
+        'txtComputerBarcode
+        '
+        Me.txtComputerBarcode.Location = New System.Drawing.Point(330, 45)
+        Me.txtComputerBarcode.Name = "txtComputerBarcode"
+        Me.txtComputerBarcode.Size = New System.Drawing.Size(150, 23)
+        '
+        'lblSerialNumberManufacturer
+        '
+        Me.lblSerialNumberManufacturer.AutoSize = True
+        Me.lblSerialNumberManufacturer.Location = New System.Drawing.Point(500, 48)
+        Me.lblSerialNumberManufacturer.Name = "lblSerialNumberManufacturer"
+        Me.lblSerialNumberManufacturer.Text = "Serial No.:"
+        '
+        'txtSerialNumberManufacturer
+        '
+        Me.txtSerialNumberManufacturer.Location = New System.Drawing.Point(590, 45)
+        Me.txtSerialNumberManufacturer.Name = "txtSerialNumberManufacturer"
+        Me.txtSerialNumberManufacturer.Size = New System.Drawing.Size(150, 23)
+        '
+        'btnPrintStart
+        '
+        Me.btnPrintStart.Location = New System.Drawing.Point(130, 82)
+        Me.btnPrintStart.Name = "btnPrintStart"
+        Me.btnPrintStart.Size = New System.Drawing.Size(120, 32)
+        Me.btnPrintStart.Text = "Print"
+        Me.btnPrintStart.Enabled = False
+        AddHandler Me.btnPrintStart.Click, AddressOf Me.OnPrintClick
+        '
+        'pnlPrintStatus
+        '
+        Me.pnlPrintStatus.Controls.Add(Me.lblPrintingLabels)
+        Me.pnlPrintStatus.Controls.Add(Me.ProgressBarControl1)
+        Me.pnlPrintStatus.Controls.Add(Me.btnPrintPause)
+        Me.pnlPrintStatus.Controls.Add(Me.btnPrintCancel)
+        Me.pnlPrintStatus.Controls.Add(Me.FullPrintAgainCheck)
+        Me.pnlPrintStatus.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pnlPrintStatus.Name = "pnlPrintStatus"
+        Me.pnlPrintStatus.Size = New System.Drawing.Size(1114, 80)
+        '
+        'lblPrintingLabels
+        '
+        Me.lblPrintingLabels.Location = New System.Drawing.Point(10, 10)
+        Me.lblPrintingLabels.Name = "lblPrintingLabels"
+        Me.lblPrintingLabels.AutoSize = False
+        Me.lblPrintingLabels.Size = New System.Drawing.Size(600, 23)
+        Me.lblPrintingLabels.Text = ""
+        '
+        'ProgressBarControl1
+        '
+        Me.ProgressBarControl1.Location = New System.Drawing.Point(10, 40)
+        Me.ProgressBarControl1.Name = "ProgressBarControl1"
+        Me.ProgressBarControl1.Size = New System.Drawing.Size(600, 22)
+        '
+        'btnPrintPause
+        '
+        Me.btnPrintPause.Location = New System.Drawing.Point(630, 35)
+        Me.btnPrintPause.Name = "btnPrintPause"
+        Me.btnPrintPause.Size = New System.Drawing.Size(100, 30)
+        Me.btnPrintPause.Text = "Pause"
+        AddHandler Me.btnPrintPause.Click, AddressOf Me.OnToggleLevelClick
+        '
+        'btnPrintCancel
+        '
+        Me.btnPrintCancel.Location = New System.Drawing.Point(740, 35)
+        Me.btnPrintCancel.Name = "btnPrintCancel"
+        Me.btnPrintCancel.Size = New System.Drawing.Size(100, 30)
+        Me.btnPrintCancel.Text = "Cancel"
+        Me.btnPrintCancel.Enabled = False
+        AddHandler Me.btnPrintCancel.Click, AddressOf Me.OnCheckedChanged
+        '
+        'FullPrintAgainCheck
+        '
+        Me.FullPrintAgainCheck.Location = New System.Drawing.Point(860, 40)
+        Me.FullPrintAgainCheck.Name = "FullPrintAgainCheck"
+        Me.FullPrintAgainCheck.Size = New System.Drawing.Size(200, 24)
+        Me.FullPrintAgainCheck.Text = "Clear item for a new run"
+        Me.FullPrintAgainCheck.Enabled = False
+        AddHandler Me.FullPrintAgainCheck.CheckedChanged, AddressOf Me.OnCheckedChanged
+        '
+        'pnlPrintStatusNotification
+        '
+        Me.pnlPrintStatusNotification.BackColor = System.Drawing.Color.White
+        Me.pnlPrintStatusNotification.Controls.Add(Me.lblIcon)
+        Me.pnlPrintStatusNotification.Controls.Add(Me.lblPrintStatus)
+        Me.pnlPrintStatusNotification.Controls.Add(Me.btnPrintStatusOK)
+        Me.pnlPrintStatusNotification.Controls.Add(Me.btnPrintStatusCancel)
+        Me.pnlPrintStatusNotification.Controls.Add(Me.btnPrintStatusResume)
+        Me.pnlPrintStatusNotification.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlPrintStatusNotification.Name = "pnlPrintStatusNotification"
+        Me.pnlPrintStatusNotification.Visible = False
+        '
+        'lblIcon
+        '
+        Me.lblIcon.Location = New System.Drawing.Point(10, 10)
+        Me.lblIcon.Name = "lblIcon"
+        Me.lblIcon.Size = New System.Drawing.Size(48, 48)
+        Me.lblIcon.ImageList = Me.ilIcons
+        '
+        'lblPrintStatus
+        '
+        Me.lblPrintStatus.Location = New System.Drawing.Point(70, 10)
+        Me.lblPrintStatus.Name = "lblPrintStatus"
+        Me.lblPrintStatus.Size = New System.Drawing.Size(800, 60)
+        Me.lblPrintStatus.Text = ""
+        Me.lblPrintStatus.Font = New System.Drawing.Font("Tahoma", 12.0!)
+        '
+        'btnPrintStatusOK
+        '
+        Me.btnPrintStatusOK.Location = New System.Drawing.Point(560, 80)
+        Me.btnPrintStatusOK.Name = "btnPrintStatusOK"
+        Me.btnPrintStatusOK.Size = New System.Drawing.Size(100, 30)
+        AddHandler Me.btnPrintStatusOK.Click, AddressOf Me.HandleDialogButtonClick
+        '
+        'btnPrintStatusCancel
+        '
+        Me.btnPrintStatusCancel.Location = New System.Drawing.Point(670, 80)
+        Me.btnPrintStatusCancel.Name = "btnPrintStatusCancel"
+        Me.btnPrintStatusCancel.Size = New System.Drawing.Size(100, 30)
+        AddHandler Me.btnPrintStatusCancel.Click, AddressOf Me.HandleDialogButtonClick
+        '
+        'btnPrintStatusResume
+        '
+        Me.btnPrintStatusResume.Location = New System.Drawing.Point(780, 80)
+        Me.btnPrintStatusResume.Name = "btnPrintStatusResume"
+        Me.btnPrintStatusResume.Size = New System.Drawing.Size(100, 30)
+        AddHandler Me.btnPrintStatusResume.Click, AddressOf Me.HandleDialogButtonClick
+        '
+        'tbpValidationScan
+        '
+        Me.tbpValidationScan.Controls.Add(Me.Label4)
+        Me.tbpValidationScan.Controls.Add(Me.txtValidateItemNumber)
+        Me.tbpValidationScan.Controls.Add(Me.lblValidateItemDescription)
+        Me.tbpValidationScan.Controls.Add(Me.lblFromLabel)
+        Me.tbpValidationScan.Controls.Add(Me.txtFromLabel)
+        Me.tbpValidationScan.Controls.Add(Me.lblToLabel)
+        Me.tbpValidationScan.Controls.Add(Me.txtToLabel)
+        Me.tbpValidationScan.Controls.Add(Me.btnValidateTagsStartStop)
+        Me.tbpValidationScan.Controls.Add(Me.lblScanning)
+        Me.tbpValidationScan.Controls.Add(Me.lblCurPalletCount)
+        Me.tbpValidationScan.Controls.Add(Me.pnlObsInfo)
+        Me.tbpValidationScan.Name = "tbpValidationScan"
+        Me.tbpValidationScan.Text = "Validate Tags"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(10, 12)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Text = "Item Number:"
+        '
+        'txtValidateItemNumber
+        '
+        Me.txtValidateItemNumber.Location = New System.Drawing.Point(130, 9)
+        Me.txtValidateItemNumber.Name = "txtValidateItemNumber"
+        Me.txtValidateItemNumber.Size = New System.Drawing.Size(220, 23)
+        '
+        'lblValidateItemDescription
+        '
+        Me.lblValidateItemDescription.Location = New System.Drawing.Point(360, 12)
+        Me.lblValidateItemDescription.Name = "lblValidateItemDescription"
+        Me.lblValidateItemDescription.AutoSize = False
+        Me.lblValidateItemDescription.Size = New System.Drawing.Size(740, 23)
+        Me.lblValidateItemDescription.Text = ""
+        '
+        'lblFromLabel
+        '
+        Me.lblFromLabel.AutoSize = True
+        Me.lblFromLabel.Location = New System.Drawing.Point(10, 48)
+        Me.lblFromLabel.Name = "lblFromLabel"
+        Me.lblFromLabel.Text = "Reprint from:"
+        '
+        'txtFromLabel
+        '
+        Me.txtFromLabel.Location = New System.Drawing.Point(130, 45)
+        Me.txtFromLabel.Name = "txtFromLabel"
+        Me.txtFromLabel.Size = New System.Drawing.Size(80, 23)
+        '
+        'lblToLabel
+        '
+        Me.lblToLabel.AutoSize = True
+        Me.lblToLabel.Location = New System.Drawing.Point(220, 48)
+        Me.lblToLabel.Name = "lblToLabel"
+        Me.lblToLabel.Text = "to:"
+        '
+        'txtToLabel
+        '
+        Me.txtToLabel.Location = New System.Drawing.Point(250, 45)
+        Me.txtToLabel.Name = "txtToLabel"
+        Me.txtToLabel.Size = New System.Drawing.Size(80, 23)
+        '
+        'btnValidateTagsStartStop
+        '
+        Me.btnValidateTagsStartStop.Location = New System.Drawing.Point(130, 80)
+        Me.btnValidateTagsStartStop.Name = "btnValidateTagsStartStop"
+        Me.btnValidateTagsStartStop.Size = New System.Drawing.Size(120, 32)
+        Me.btnValidateTagsStartStop.Text = "Start"
+        Me.btnValidateTagsStartStop.Enabled = False
+        AddHandler Me.btnValidateTagsStartStop.Click, AddressOf Me.HandleConnectedRunMode
+        '
+        'lblScanning
+        '
+        Me.lblScanning.Location = New System.Drawing.Point(270, 88)
+        Me.lblScanning.Name = "lblScanning"
+        Me.lblScanning.AutoSize = False
+        Me.lblScanning.Size = New System.Drawing.Size(300, 23)
+        Me.lblScanning.Text = ""
+        '
+        'lblCurPalletCount
+        '
+        Me.lblCurPalletCount.Location = New System.Drawing.Point(600, 88)
+        Me.lblCurPalletCount.Name = "lblCurPalletCount"
+        Me.lblCurPalletCount.AutoSize = False
+        Me.lblCurPalletCount.Size = New System.Drawing.Size(200, 23)
+        Me.lblCurPalletCount.Text = ""
+        '
+        'pnlObsInfo
+        '
+        Me.pnlObsInfo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.pnlObsInfo.Controls.Add(Me.Label7)
+        Me.pnlObsInfo.Controls.Add(Me.lblValidatePassCount)
+        Me.pnlObsInfo.Controls.Add(Me.lblValidateFailCount)
+        Me.pnlObsInfo.Controls.Add(Me.lblTagData)
+        Me.pnlObsInfo.Controls.Add(Me.lblValidateFullTagData)
+        Me.pnlObsInfo.Location = New System.Drawing.Point(10, 120)
+        Me.pnlObsInfo.Name = "pnlObsInfo"
+        Me.pnlObsInfo.Size = New System.Drawing.Size(1090, 250)
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(10, 20)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Text = "Pass / Fail:"
+        '
+        'lblValidatePassCount
+        '
+        Me.lblValidatePassCount.Location = New System.Drawing.Point(150, 10)
+        Me.lblValidatePassCount.Name = "lblValidatePassCount"
+        Me.lblValidatePassCount.AutoSize = False
+        Me.lblValidatePassCount.Size = New System.Drawing.Size(120, 23)
+        Me.lblValidatePassCount.Text = "0"
+        Me.lblValidatePassCount.Font = New System.Drawing.Font("Tahoma", 20.0!)
+        Me.lblValidatePassCount.Height = 40
+        '
+        'lblValidateFailCount
+        '
+        Me.lblValidateFailCount.Location = New System.Drawing.Point(300, 10)
+        Me.lblValidateFailCount.Name = "lblValidateFailCount"
+        Me.lblValidateFailCount.AutoSize = False
+        Me.lblValidateFailCount.Size = New System.Drawing.Size(120, 23)
+        Me.lblValidateFailCount.Text = "0"
+        Me.lblValidateFailCount.Font = New System.Drawing.Font("Tahoma", 20.0!)
+        Me.lblValidateFailCount.Height = 40
+        '
+        'lblTagData
+        '
+        Me.lblTagData.Location = New System.Drawing.Point(10, 70)
+        Me.lblTagData.Name = "lblTagData"
+        Me.lblTagData.AutoSize = False
+        Me.lblTagData.Size = New System.Drawing.Size(1060, 23)
+        Me.lblTagData.Text = ""
+        Me.lblTagData.Font = New System.Drawing.Font("Tahoma", 14.0!)
+        Me.lblTagData.Height = 60
+        '
+        'lblValidateFullTagData
+        '
+        Me.lblValidateFullTagData.Location = New System.Drawing.Point(10, 140)
+        Me.lblValidateFullTagData.Name = "lblValidateFullTagData"
+        Me.lblValidateFullTagData.AutoSize = False
+        Me.lblValidateFullTagData.Size = New System.Drawing.Size(1060, 23)
+        Me.lblValidateFullTagData.Text = ""
+        '
+        'ppLoading
+        '
+        Me.ppLoading.Caption = "Loading items"
+        Me.ppLoading.Location = New System.Drawing.Point(410, 300)
+        Me.ppLoading.Name = "ppLoading"
+        Me.ppLoading.Size = New System.Drawing.Size(300, 80)
+        '
+        'Timer1
+        '
+        Me.Timer1.Interval = 500
+        AddHandler Me.Timer1.Tick, AddressOf Me.HandleConnectionCheck
+        '
+        'bgwRetrieveRFIDTable
+        '
+        Me.bgwRetrieveRFIDTable.WorkerReportsProgress = True
+        AddHandler Me.bgwRetrieveRFIDTable.DoWork, AddressOf Me.OnLoadItemsDoWork
+        AddHandler Me.bgwRetrieveRFIDTable.ProgressChanged, AddressOf Me.OnLoadProgressChanged
+        AddHandler Me.bgwRetrieveRFIDTable.RunWorkerCompleted, AddressOf Me.OnLoadItemsCompleted
+        '
         'frmMain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(9.0!, 17.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1122, 656)
+        Me.ClientSize = New System.Drawing.Size(1122, 860)
+        Me.Controls.Add(Me.ppLoading)
         Me.Controls.Add(Me.tabMain)
+        Me.Controls.Add(Me.XtraTabControl1)
+        Me.Controls.Add(Me.TableLayoutPanel1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "frmMain"
         Me.Text = "Label Printer"
@@ -1300,6 +1858,21 @@ Partial Class frmMain
         CType(Me.grpPrintControls, ComponentModel.ISupportInitialize).EndInit()
         CType(Me.pnlPrinting, ComponentModel.ISupportInitialize).EndInit()
         CType(Me.vScrollBar, ComponentModel.ISupportInitialize).EndInit()
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.cmsMenu.ResumeLayout(False)
+        CType(Me.XtraTabControl1, ComponentModel.ISupportInitialize).EndInit()
+        Me.XtraTabControl1.ResumeLayout(False)
+        Me.tbpPrintLabels.ResumeLayout(False)
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        Me.pnlPrintStatus.ResumeLayout(False)
+        Me.pnlPrintStatus.PerformLayout()
+        CType(Me.ProgressBarControl1.Properties, ComponentModel.ISupportInitialize).EndInit()
+        Me.pnlPrintStatusNotification.ResumeLayout(False)
+        Me.tbpValidationScan.ResumeLayout(False)
+        Me.tbpValidationScan.PerformLayout()
+        Me.pnlObsInfo.ResumeLayout(False)
+        Me.pnlObsInfo.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -1,16 +1,16 @@
-Imports NorthernApex.Logger
+Imports RenleTro.Logger
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
 #Region "Scanner"
 
-    Private Sub OnScannerConnectionChanged(ByVal Scanner As NorthernApex.Zebra.BarcodeEngine.scanner,
+    Private Sub OnScannerConnectionChanged(ByVal Scanner As RenleTro.Zebra.BarcodeEngine.scanner,
                                            ByVal Connected As Boolean)
         ' Scanner events can arrive off the UI thread. BeginInvoke re-posts this same handler to
         ' the form's thread without blocking the caller, and the Else branch then runs there.
         If InvokeRequired Then
-            BeginInvoke(New NorthernApex.Zebra.BarcodeEngine.BarcodeEngine.ScannerConnectionChangeDelegate(
+            BeginInvoke(New RenleTro.Zebra.BarcodeEngine.BarcodeEngine.ScannerConnectionChangeDelegate(
                       AddressOf OnScannerConnectionChanged), Scanner, Connected)
         Else
             Log(LogLevel.INFO, "Scanner {0} with serial number ({1}) and model ({2}) {3}", Scanner.scannerID,
@@ -31,17 +31,17 @@ Partial Public Class frmMain
 
             'First check if this is an item barcode
             If Barcode.StartsWith(Configuration.Settings.BarcodeMatchItem) Then
-                Select Case tabPages.SelectedTabPageIndex
+                Select Case XtraTabControl1.SelectedTabPageIndex
                     Case 0
-                        txtItemNumber.Text = Barcode
+                        txtPrintItemNumber.Text = Barcode
                     Case 1
-                        txtTestItemNumber.Text = Barcode
+                        txtValidateItemNumber.Text = Barcode
                 End Select
             End If
 
             'This is the workstation barcode
             If Barcode.StartsWith(Configuration.Settings.CT_MAC_ComputerBarcode) Then
-                Select Case tabPages.SelectedTabPageIndex
+                Select Case XtraTabControl1.SelectedTabPageIndex
                     Case 0
                         txtComputerBarcode.Text = Barcode
                 End Select
@@ -62,14 +62,14 @@ Partial Public Class frmMain
     ''' </summary>
     Protected Function ValidateItemNum(ByVal Ctrl As Control) As Boolean
         ' The description is cleared first so that a failed lookup leaves no stale text.
-        LocalMessage.Text = Nothing
+        lblPrintItemDescription.Text = Nothing
         ' Empty text fails silently, with no message box.
         If String.IsNullOrEmpty(Ctrl.Text) Then Return False
         Dim strItemNum As String = Ctrl.Text.Trim()
         If strItemNum.StartsWith(Configuration.Settings.BarcodeMatchItem) Then
             Dim item As ItemRecord = Nothing
             If (TryGetItem(strItemNum, item)) Then
-                LocalMessage.Text = GetItemDescription(item)
+                lblPrintItemDescription.Text = GetItemDescription(item)
                 If item.ProcessCode = CabineTRACK.Constants.ProcessCodes.DoNotUse Then
                     MessageBox.Show(Configuration.Settings.CT_MAC_ItemCode4_1Msg,
                                     Configuration.Settings.CT_MAC_ItemCode4_2Msg, MessageBoxButtons.OK,
@@ -109,8 +109,16 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    ''' <summary>
+    ''' The queue drains after every label; the printer status label then shows whether the
+    ''' printer is still there.
+    ''' </summary>
     Private Sub OnPrinterUnavailable(ByVal sender As PrinterControl)
-        Throw New NotImplementedException()
+        If InvokeRequired Then
+            BeginInvoke(New PrinterControl.PrintQueueEmptyDelegate(AddressOf OnPrinterUnavailable), sender)
+        Else
+            UpdatePrinterStatus()
+        End If
     End Sub
 
     Private Sub OnLabelPrinted(ByVal sender As PrinterControl, ByVal Success As Boolean, ByVal Information As String)
@@ -129,19 +137,19 @@ Partial Public Class frmMain
     Private Sub OnPrintClick(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim item As ItemRecord = Nothing
 
-        Dim found As Boolean = TryGetItem(txtItemNumber.Text, item)
+        Dim found As Boolean = TryGetItem(txtPrintItemNumber.Text, item)
         _printRun = New PrintRun(item.ItemNumber, item.Description, item.Dimensions, item.OLFPartNumber,
-        GetBooleanFromString(txtComputerBarcode.Text))
+        CInt(Val(txtPrintQty.Text)))
         UpdateControlState()
 
         _tagManager.ItemNumber = _printRun.ItemNumber
-        btnPrint.Enabled = False
-        btnToggleLevel.Text = Configuration.Settings.ConsoleToggleMiscCaption
-        btnPrintMisc.Enabled = True
+        btnPrintStart.Enabled = False
+        btnPrintPause.Text = Configuration.Settings.ConsoleToggleMiscCaption
+        btnPrintCancel.Enabled = True
         ' The progress bar is reset and sized to the run quantity before the first job is sent.
-        prgPrintQuantity.Position = 0
-        prgPrintQuantity.Properties.Maximum = _printRun.PrintQuantity
-        lblPrintQuantity.Text = String.Format(Configuration.Settings.ConsoleLabelTextLabel, _printRun.PrintQuantity)
+        ProgressBarControl1.Position = 0
+        ProgressBarControl1.Properties.Maximum = _printRun.PrintQuantity
+        lblPrintingLabels.Text = String.Format(Configuration.Settings.ConsoleLabelTextLabel, _printRun.PrintQuantity)
 
         ' A new run always starts at the Misc level, and its first job goes out at once.
         _printingLevel = PrintingLevel.Misc
@@ -156,11 +164,11 @@ Partial Public Class frmMain
         Select Case _printingLevel
             Case PrintingLevel.Misc
                 _printingLevel = PrintingLevel.Carton
-                btnToggleLevel.Text = Configuration.Settings.ConsoleToggleCartonCaption
+                btnPrintPause.Text = Configuration.Settings.ConsoleToggleCartonCaption
             Case PrintingLevel.Carton
                 _printingLevel = PrintingLevel.Misc
                 SendPrintJob()
-                btnToggleLevel.Text = Configuration.Settings.ConsoleToggleMiscCaption
+                btnPrintPause.Text = Configuration.Settings.ConsoleToggleMiscCaption
         End Select
     End Sub
 
@@ -171,14 +179,14 @@ Partial Public Class frmMain
     Private Sub ApplyPrintingState(ByVal isChecked As Boolean)
         ' Setting Done makes the toggle button inert until the next print run.
         _printingLevel = PrintingLevel.Done
-        btnPrintMisc.Enabled = False
+        btnPrintCancel.Enabled = False
         If isChecked Then
-            txtItemNumber.Text = Nothing
+            txtPrintItemNumber.Text = Nothing
             txtComputerBarcode.Text = Nothing
         Else
-            btnPrint.Enabled = _formValidator.Validate()
+            btnPrintStart.Enabled = _formValidator.Validate()
         End If
-        Dim x As Boolean = txtItemNumber.Focus()
+        Dim x As Boolean = txtPrintItemNumber.Focus()
     End Sub
 
     Private Sub UpdatePrinterStatus()
@@ -204,7 +212,7 @@ Partial Public Class frmMain
         Dim message As String = String.Format(Configuration.Settings.AppScannerStatusCaption,
                                               If(bOnline, Configuration.Settings.AppOnlineCaption,
                                                  Configuration.Settings.AppOfflineCaption))
-        lblScannerStatus.Text = message
-        lblScannerStatus.BackColor = If(bOnline, _accentColor, _disconnectedColor)
+        lblBarcodeStatus.Text = message
+        lblBarcodeStatus.BackColor = If(bOnline, _accentColor, _disconnectedColor)
     End Sub
 End Class

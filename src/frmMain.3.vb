@@ -1,8 +1,8 @@
 Imports System.ComponentModel
 Imports System.IO
-Imports NorthernApex.CabineTRACK.AWC
-Imports NorthernApex.RFID.ThingMagic.TagReading
-Imports NorthernApex.RFID.EPCglobal.TagReading
+Imports RenleTro.CabineTRACK.AWC
+Imports RenleTro.RFID.ThingMagic.TagReading
+Imports RenleTro.RFID.EPCglobal.TagReading
 
 
 Partial Public Class frmMain
@@ -27,21 +27,21 @@ Partial Public Class frmMain
             If (l IsNot Nothing And l.RFIDStatus = "True") Then
                 ' The run counter only advances on a tag the print log confirms as "True".
                 _printRun.PrintedQty += 1
-                PrintProgressBar.Value = _printRun.PrintedQty
-                MessageLabel.ForeColor = Color.Green
+                ProgressBarControl1.Value = _printRun.PrintedQty
+                lblPrintStatus.ForeColor = Color.Green
                 ' Returning here skips the counter text and stops any further print job for a
                 ' finished run.
                 If (_printRun.IsComplete) Then
                     _printingLevel = PrintingLevel.FullyPrinted
-                    MessageLabel.ForeColor = Color.Green
-                    PrimaryPanel.Enabled = True
+                    lblPrintStatus.ForeColor = Color.Green
+                    Panel2.Enabled = True
                     FullPrintAgainCheck.Enabled = True
                     ShowMessage(My.Settings.SyviTraLabelPrinter_PrintCommandComplete, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, 0)
                     Return
                 End If
                 ' This shows the number of the label now being printed, one past the confirmed
                 ' count.
-                LogQueueDisplay.Text = String.Format(My.Settings.StatusList_LabelsPrintedQt, _printRun.PrintedQty + 1,
+                lblPrintingLabels.Text = String.Format(My.Settings.StatusList_LabelsPrintedQt, _printRun.PrintedQty + 1,
                                                      _printRun.PrintQuantity)
                 ' In the PartCountGate level each confirmed tag triggers the next label, so a
                 ' label is only sent after the one before it is verified.
@@ -51,13 +51,13 @@ Partial Public Class frmMain
             Else
                 'not confirmed! FAIL State!
                 _printingLevel = PrintingLevel.Fault
-                MessageLabel.ForeColor = Color.Red
+                lblPrintStatus.ForeColor = Color.Red
                 ShowMessage(My.Settings.SyviTraLabelPrinter_PrintTagFailure, MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1, 0)
             End If
         Else
             _printingLevel = PrintingLevel.Fault
-            MessageLabel.ForeColor = Color.Red
-            PrimaryPanel.Enabled = True
+            lblPrintStatus.ForeColor = Color.Red
+            Panel2.Enabled = True
             FullPrintAgainCheck.Enabled = True
             ShowMessage(My.Settings.SyviTraLabelPrinter_PrintlCmdFailed, MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1, 0)
         End If
@@ -93,7 +93,7 @@ Partial Public Class frmMain
             Dim ccFileParser As FileIO.TextFieldParser = New FileIO.TextFieldParser(TagdataFilePath)
             Try
                 With ccFileParser
-                    .SetDelimiters(LoadItemFailureCaption)
+                    .SetDelimiters(",")
                     Do While .EndOfData = False
                         s = .ReadFields()
                         Dim Item As New ItemRecord
@@ -160,7 +160,7 @@ Partial Public Class frmMain
 
     Private Sub OnLoadItemsCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
         Me.Enabled = True
-        ItemLoadingIndicator.Visible = False
+        ppLoading.Visible = False
         ' A cancelled load does nothing here. A thrown error is only logged, with no popup.
         If (Not e.Cancelled) Then
             If (e.Error IsNot Nothing) Then
@@ -184,18 +184,18 @@ Partial Public Class frmMain
 
         LoadPanel()
 
-        MessagePanel.BringToFront()
-        MessagePanel.Visible = True
+        pnlPrintStatusNotification.BringToFront()
+        pnlPrintStatusNotification.Visible = True
     End Sub
 
     Private Sub UpdateControlState()
-        MessagePanel.Visible = False
+        pnlPrintStatusNotification.Visible = False
     End Sub
 
     Protected Sub LoadPanel()
-        MessageIconBox.Image = MapMessageIcon(_messageIcon)
-        MessageLabel.Text = _messageText
-        MessageLabel.TextAlign = GetMessageAlignment(_messageOptions)
+        lblIcon.ImageIndex = MapMessageIcon(_messageIcon)
+        lblPrintStatus.Text = _messageText
+        lblPrintStatus.TextAlign = GetMessageAlignment(_messageOptions)
         CreateDialogButtons(_messageButtons, _messageDefaultButton)
     End Sub
 

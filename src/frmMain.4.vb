@@ -63,7 +63,7 @@ Partial Public Class frmMain
 
     Private Sub CreateDialogButtons(buttons As MessageBoxButtons, defaultbutton As MessageBoxDefaultButton)
 
-        Dim AllButtons() As DevExpress.XtraEditors.SimpleButton = {btnOK, btnCancel, btnYes}
+        Dim AllButtons() As DevExpress.XtraEditors.SimpleButton = {btnPrintStatusOK, btnPrintStatusCancel, btnPrintStatusResume}
 
         ' Hide all three first so buttons from an earlier dialog do not stay visible.
         For Each b In AllButtons
@@ -73,7 +73,7 @@ Partial Public Class frmMain
         Dim DRList As List(Of DialogResult) = GetDialogResults(_messageButtons)
         Dim DefaultIndex As Integer = GetDefaultButtonIndex(_messageDefaultButton)
 
-        ' Buttons fill from the right. With OK only, the offset is 3 - 1 = 2, so btnYes shows the
+        ' Buttons fill from the right. With OK only, the offset is 3 - 1 = 2, so btnPrintStatusResume shows the
         ' OK text. At most three results are ever returned, so the offset is never negative.
         Dim ButtonOffset As Integer = AllButtons.Length - DRList.Count
 
@@ -230,22 +230,22 @@ Partial Public Class frmMain
         ' The mode guard makes a second call a no-op once the mode is no longer LabelSetup.
         If _runMode = RunModes.LabelSetup Then
 
-            _labelSource = txtSource.Text
+            _labelSource = txtValidateItemNumber.Text
             ' Both label counters restart at 0 and the pending list is emptied for each new
             ' source.
             _firstLabelIndex = 0
             _lastLabelIndex = 0
             _pendingLabels.Clear()
 
-            lblFirstLabel.Text = _firstLabelIndex.ToString()
-            lblLastLabel.Text = _lastLabelIndex.ToString()
+            lblValidatePassCount.Text = _firstLabelIndex.ToString()
+            lblValidateFailCount.Text = _lastLabelIndex.ToString()
 
             SetRunMode(RunModes.LabelPrinting)
 
-            txtSource.Enabled = False
-            btnStart.Visible = False
+            txtValidateItemNumber.Enabled = False
+            btnValidateTagsStartStop.Visible = False
 
-            _controlHandle.SetReadPower(3000)
+            _controlHandle.TxPower = 3000
 
         End If
 
@@ -255,17 +255,17 @@ Partial Public Class frmMain
 
         If _runMode = RunModes.ReprintSetup Then
 
-            btnStart.Visible = False
+            btnValidateTagsStartStop.Visible = False
 
-            Dim started As Boolean = _controlHandle.StartReading(0)
+            _controlHandle.StartReadTag(System.Threading.Timeout.Infinite)
 
             lblReaderStatus.BackColor = Color.Green
             lblReaderStatus.ForeColor = Color.Black
 
-            txtSource.Enabled = False
+            txtValidateItemNumber.Enabled = False
             txtFromLabel.Text = Nothing
             txtToLabel.Text = Nothing
-            lblMode.ForeColor = Color.White
+            lblCurPalletCount.ForeColor = Color.White
 
             SetRunMode(RunModes.Reprinting)
 
@@ -276,7 +276,7 @@ Partial Public Class frmMain
     Protected Overloads Function ValidateValidationItemNum(ByVal Ctrl As System.Windows.Forms.Control) As Boolean
 
         ' Cleared first so any rejected or unknown item leaves no stale description.
-        lblDescription.Text = Nothing
+        lblValidateItemDescription.Text = Nothing
 
         If String.IsNullOrEmpty(Ctrl.Text) Then
 
@@ -293,7 +293,7 @@ Partial Public Class frmMain
 
                 If TryGetItem(itemID, i) Then
 
-                    lblDescription.Text = i.Description
+                    lblValidateItemDescription.Text = i.Description
 
                     Return True
 

@@ -1,14 +1,14 @@
 Imports System.IO.Ports
 Imports System.Runtime.CompilerServices
 Imports System.Xml.Serialization
-Imports NorthernApex
-Imports NorthernApex.CabineTRACK.AWC
-Imports NorthernApex.Extensions
-Imports NorthernApex.RFID.EPCglobal
-Imports NorthernApex.RFID.ThingMagic
-Imports NorthernApex.RFID.ThingMagic.C1G2
-Imports NorthernApex.Zebra.BarcodeEngine
-Imports NorthernApex.Zebra.BarcodeEngine.Commands.LPL
+Imports RenleTro
+Imports RenleTro.CabineTRACK.AWC
+Imports RenleTro.Extensions
+Imports RenleTro.RFID.EPCglobal
+Imports RenleTro.RFID.ThingMagic
+Imports RenleTro.RFID.ThingMagic.C1G2
+Imports RenleTro.Zebra.BarcodeEngine
+Imports RenleTro.Zebra.BarcodeEngine.Commands.LPL
 Imports Westwind.Utilities.Data
 
 Partial Public Class frmMain
@@ -65,13 +65,13 @@ Partial Public Class frmMain
         Dim labelColor As Color = Color.Black
         Dim cnt As Integer = 1
 
-        lblPairingResult.Text = Nothing
-        lblPairingLeft.Text = Nothing
+        lblTagData.Text = Nothing
+        lblValidateFullTagData.Text = Nothing
 
         ' With more than two tags the counters stay unchanged and only the warning shows. With
         ' zero or one tag the labels are cleared and the indicator is set to black.
         If (tags.Count > 2) Then
-            lblPairingResult.Text = String.Format("More than 2 tags detected ({0}). Only one log file and bag of boxes should be detected at a time.", tags.Count.ToString())
+            lblTagData.Text = String.Format("More than 2 tags detected ({0}). Only one log file and bag of boxes should be detected at a time.", tags.Count.ToString())
             labelColor = Color.Red
         ElseIf tags.Count = 2 Then
             Dim firstTag As RFIDTag = tags.GetTagByAntennaPort(1)
@@ -90,12 +90,12 @@ Partial Public Class frmMain
             ' A tag whose EPC data is not an IAWCTag counts as rejected, the same as a part
             ' mismatch.
             If (fTag Is Nothing) Then
-                lblPairingResult.Text = "Cannot read left tag - WRONG TAG TYPE"
+                lblTagData.Text = "Cannot read left tag - WRONG TAG TYPE"
                 labelColor = Color.Red
                 _lastLabelIndex += cnt
             Else
-                lblPairingLeft.Text = fTag.ToString
-                lblPairingResult.Text = fTag.PartNumber
+                lblValidateFullTagData.Text = fTag.ToString
+                lblTagData.Text = fTag.PartNumber
 
                 ' The part number match ignores case.
                 If String.Compare(fTag.PartNumber, _labelSource, True) = 0 Then
@@ -108,10 +108,10 @@ Partial Public Class frmMain
             End If
         End If
 
-        lblTotalTagsProcessed.Text = _firstLabelIndex.ToString()
-        lblTotalBypassed.Text = _lastLabelIndex.ToString()
+        lblValidatePassCount.Text = _firstLabelIndex.ToString()
+        lblValidateFailCount.Text = _lastLabelIndex.ToString()
 
-        cb_PercentComplete.SetPercentageComplete(labelColor)
+        pnlObsInfo.BackColor = labelColor
 
     End Sub
 
@@ -129,7 +129,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub UpdateShiftLabel()
-        tssl_shiftLabel.Text = String.Format(Strings.Trans().ActiveShiftDisplay, _shiftManager.ID.ToString(), _shiftManager.Name)
+        lblCurrentShift.Text = String.Format(Strings.Trans().ActiveShiftDisplay, _shiftManager.ID.ToString(), _shiftManager.Name)
+        ' Scans are taken once a shift is known.
+        If _runMode = RunModes.WaitingToDetermineShift AndAlso _shiftManager.ID <> 0 Then SetRunMode(RunModes.operational)
     End Sub
 
 
@@ -143,13 +145,15 @@ Partial Public Class frmMain
             connectionString = _controlHandle.ComPort
         End If
 
-        tssl_ReaderStatusLevel.Text = String.Format(Strings.Trans().DisplayReaderStatus, connectionString)
+        lblReaderStatus.Text = String.Format(Strings.Trans().DisplayReaderStatus, connectionString)
 
-        tssl_ReaderStatusLevel.BackColor = If(isConnected, _accentColor, _disconnectedColor)
+        lblReaderStatus.BackColor = If(isConnected, _accentColor, _disconnectedColor)
+        ' While disconnected, Timer1 makes the label blink.
+        Timer1.Enabled = Not isConnected
     End Sub
 
     Private Sub ShowDropDownMenu(sender As Object, e As EventArgs)
-        dropdownOptions.Show(ribbCtrl.PointToScreen(New Point(0, ribbCtrl.Height)), ToolStripDropDownDirection.BelowLeft)
+        cmsMenu.Show(btnMenu.PointToScreen(New Point(0, btnMenu.Height)), ToolStripDropDownDirection.BelowLeft)
     End Sub
 
     Private Sub OnToolItemClick(sender As Object, e As EventArgs)
@@ -216,7 +220,7 @@ Partial Public Class frmMain
                  Not App.Configuration.LunchTime.Equals(prevLunch) Then
 
                 _shiftManager = New ShiftManager(App.Configuration.StartTime, App.Configuration.CloseTime, App.Configuration.LunchTime)
-                AddHandler _shiftManager.ShiftChanged, AddressOf OnShiftChanged
+                AddHandler _shiftManager.OnShiftChange, AddressOf OnShiftChanged
                 UpdateShiftLabel()
                 _tagManager = _shiftManager.TagManager
             ElseIf Not App.Configuration.PortType = prevPortType OrElse _
@@ -242,7 +246,7 @@ Partial Public Class frmMain
 
             ' Read power is sent to the reader only when the setting changed.
             If Not prevReader = App.Configuration.Reader Then
-                _controlHandle.ReadPower = App.Configuration.Reader
+                _controlHandle.TxPower = App.Configuration.Reader
             End If
 
         End Using

@@ -122,4 +122,16 @@ Partial Class frmMain
     Friend WithEvents mnuExit As ToolStripMenuItem
     Friend WithEvents bgwRetrieveRFIDTable As BackgroundWorker
     Friend WithEvents Timer1 As Timer
+    Friend WithEvents lblComputerBarcode As System.Windows.Forms.Label
+    Friend WithEvents txtComputerBarcode As System.Windows.Forms.TextBox
+    Friend WithEvents lblSerialNumberManufacturer As System.Windows.Forms.Label
+    Friend WithEvents txtSerialNumberManufacturer As System.Windows.Forms.TextBox
+    Friend WithEvents FullPrintAgainCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents lblFromLabel As System.Windows.Forms.Label
+    Friend WithEvents txtFromLabel As System.Windows.Forms.TextBox
+    Friend WithEvents lblToLabel As System.Windows.Forms.Label
+    Friend WithEvents txtToLabel As System.Windows.Forms.TextBox
+    Friend WithEvents btnZebraCaptualDataconnection As System.Windows.Forms.Button
+    Friend WithEvents btnM5eConnection As System.Windows.Forms.Button
+    Friend WithEvents btnPrinterConnection As System.Windows.Forms.Button
 End Class

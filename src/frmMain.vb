@@ -57,9 +57,12 @@ Partial Public Class frmMain
         AddHandler _printerControl.StatusChange, AddressOf OnPrinterStateChanged
         _printerControl.Start()
 
-        pbRfidTable.Position = 0
-        pbRfidTable.Properties.Maximum = 100
-        lblRfidTableStatus.Text = ""
+        ProgressBarControl1.Position = 0
+        ProgressBarControl1.Properties.Maximum = 100
+        lblPrintingLabels.Text = ""
+        ' The form is usable again once the item list has loaded.
+        Me.Enabled = False
+        bgwRetrieveRFIDTable.RunWorkerAsync()
 
         _shiftManager = ShiftManager.Create(App.Configuration.ShiftsYamlPath, App.Configuration.IsTicklerMode, App.Configuration.DatabasePath)
 
@@ -71,14 +74,14 @@ Partial Public Class frmMain
         _formValidator = FormValidator.Create()
 
         AddHandler _formValidator.ControlValidated, AddressOf OnItemNumValidated
-        _formValidator.Add(txtItemNum, Nothing, AddressOf ValidateItemNum, True)
+        _formValidator.Add(txtPrintItemNumber, Nothing, AddressOf ValidateItemNum, True)
 
         _formValidator.Add(txtSerialNumberManufacturer, 4, 13, 0, True, False)
 
         btnZebraCaptualDataconnection.Text = Nothing
         btnPrinterConnection.Text = Nothing
         btnM5eConnection.Text = ""
-        lblValidationResult.Text = ""
+        lblScanning.Text = ""
 
         _pendingLabels = New List(Of String)()
 
@@ -87,18 +90,18 @@ Partial Public Class frmMain
         ' opens with this configuration.
         AddHandler _controlHandle.ConnectionStatusChanged, AddressOf UpdateConnectionStatus
         AddHandler _controlHandle.ReaderInformationChange, AddressOf OnReaderInformationChanged
-        AddHandler _controlHandle.StatusChange, AddressOf OnReaderStatusChanged
+        AddHandler _controlHandle.StatusChange, AddressOf OnRfidStatusChanged
         AddHandler _controlHandle.RFIDTagsRead, AddressOf OnRfidTagsRead
         _controlHandle.ComPort = App.Configuration.RfidComPort
-        _controlHandle.ActiveAntennas = Antennas.Antenna1
-        _controlHandle.ReadPower = App.Configuration.RfidReadPower
+        _controlHandle.Antenna = Antennas.Antenna1
+        _controlHandle.TxPower = App.Configuration.RfidReadPower
         _controlHandle.Start()
 
         _scanValidator = FormValidator.Create()
         AddHandler _scanValidator.ControlValidated, AddressOf OnValidationItemNumValidated
-        _scanValidator.Add(txtValidationItemNum, Nothing, AddressOf ValidateValidationItemNum, True)
+        _scanValidator.Add(txtValidateItemNumber, Nothing, AddressOf ValidateValidationItemNum, True)
 
-        txtScanInput.Focus()
+        txtPrintItemNumber.Focus()
 
         ConnectBarcodeScanner()
 
@@ -166,7 +169,7 @@ Partial Public Class frmMain
         End If
 
         ' Trim drops surrounding whitespace, such as line-end characters, before validation.
-        ProcessScannedBarcode(scanData.Barcode.Trim())
+        HandleBarcodeRead(scanData.Barcode.Trim())
 
     End Sub
 

@@ -1,0 +1,8 @@
+^XA
+^FX label template^FS
+^RS8
+^RFW,H^FD[EPC]^FS
+^HV
+^FO40,40^A0N,50,50^FD[ITEM]^FS
+^FO40,110^A0N,40,40^FD[OLF]^FS
+^XZ
