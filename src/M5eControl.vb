@@ -666,12 +666,11 @@ Public Class M5eControl
                 mKillTagStopped.Set()
 
             Case CtrlEventId.Disconnect
-                ' A Connect that came after this Disconnect keeps the reader open.
-                If Not mIsOpen Then
-                    mProcessTimeOutTimer.Change(Timeout.Infinite, Timeout.Infinite)
-                    mPollReaderEvent.Reset()
-                    ProcessM5e_Thread_UnInit()
-                End If
+                ' After a Connect that came in the meantime, the next pass reconnects, on the port
+                ' set by then.
+                mProcessTimeOutTimer.Change(Timeout.Infinite, Timeout.Infinite)
+                mPollReaderEvent.Reset()
+                ProcessM5e_Thread_UnInit()
                 mDisconnected.Set()
 
             Case CtrlEventId.ProcessTimeout

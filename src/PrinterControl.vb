@@ -140,8 +140,9 @@ Public Class PrinterControl
     Private Sub ProcessEvent(ByVal CtrlEvent As CtrlEvent)
         Select Case CtrlEvent.EventId
             Case CtrlEventId.Disconnect
-                ' A Connect that came after this Disconnect keeps the link.
-                If Not mIsOpen Then CloseLink()
+                ' After a Connect that came in the meantime, the next pass reconnects, at the
+                ' address set by then.
+                CloseLink()
                 mDisconnected.Set()
             Case CtrlEventId.PrintLabel
                 If Not IsOpen Then ConnectInit()

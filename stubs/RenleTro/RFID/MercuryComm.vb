@@ -48,7 +48,6 @@ Namespace RenleTro.RFID.ThingMagic
         Private mBaud As Integer
         Private mLastError As Integer
         Private mRegion As RegionCodes = RegionCodes.NA
-        Private mSearchPort As Integer = AntennaSelection.IANT_ALL
         Private mUniqueByAntenna As Boolean
         Private mReadPower As UShort
         Private mInfo As ReaderInformation
@@ -152,7 +151,7 @@ Namespace RenleTro.RFID.ThingMagic
 
         ''' <summary>Restricts inventories to one port; transmit and receive port must be the same.</summary>
         Public Function SetAntennaSearchList(tx As Antennas, rx As Antennas) As Boolean
-            If Linked() AndAlso Result(tx >= 1 AndAlso tx <= 4 AndAlso rx = tx) Then mSearchPort = tx
+            If Linked() Then Result(tx >= 1 AndAlso tx <= 4 AndAlso rx = tx)
             Return mLastError = 0
         End Function
 
@@ -172,10 +171,14 @@ Namespace RenleTro.RFID.ThingMagic
             Return mLastError = 0
         End Function
 
-        ''' <summary>Inventories the search-list antennas into the tag buffer; tagCount is the number of tags seen.</summary>
+        ''' <summary>
+        ''' Inventories the field for timeout_ms into the tag buffer; tagCount is the number of tags
+        ''' seen. The field file names the port of each tag, so every port is inventoried.
+        ''' </summary>
         Public Function ReadTagsEpc(timeout_ms As UShort, ByRef tagCount As Byte) As Boolean
             tagCount = 0
-            If Linked() Then tagCount = CByte(Math.Min(Inventory(mSearchPort).Count, 255))
+            Thread.Sleep(timeout_ms)
+            If Linked() Then tagCount = CByte(Math.Min(Inventory(AntennaSelection.IANT_ALL).Count, 255))
             Return mLastError = 0
         End Function
 
