@@ -22,6 +22,8 @@ Friend Class Station
         App.Configuration.ReaderPort = FieldFile
         Dim port As Integer = Interlocked.Increment(mNextPort)
         App.Configuration.PrinterName = "localhost:" & port
+        ' Saved, as the options dialog would, since opening it reloads the stored settings.
+        App.Configuration.Save()
         Printer = New PrinterStandIn.PrinterStandIn(port, If(voidLabels, New Integer() {}))
         Printer.Start()
         Form = New frmMain()
