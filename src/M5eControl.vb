@@ -506,6 +506,8 @@ Public Class M5eControl
                         Do While Not mEventQueue.IsEmpty
                             ProcessEvent(mEventQueue.Dequeue())
                         Loop
+                        ' After a Disconnect there is nothing to wait for: the next pass reconnects.
+                        If Not Me.IsConnected Then Continue Do
                         WaitForThreadsResult = WaitHandle.WaitAny(WaitForThreads, mWakeupInterval, True)
                         Select Case WaitForThreadsResult
                             Case 0

@@ -1581,7 +1581,7 @@ Partial Class frmMain
         '
         Me.FullPrintAgainCheck.Location = New System.Drawing.Point(860, 40)
         Me.FullPrintAgainCheck.Name = "FullPrintAgainCheck"
-        Me.FullPrintAgainCheck.Size = New System.Drawing.Size(200, 24)
+        Me.FullPrintAgainCheck.AutoSize = True
         Me.FullPrintAgainCheck.Text = "Clear item for a new run"
         Me.FullPrintAgainCheck.Enabled = False
         AddHandler Me.FullPrintAgainCheck.CheckedChanged, AddressOf Me.OnCheckedChanged

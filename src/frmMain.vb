@@ -60,8 +60,6 @@ Partial Public Class frmMain
         ProgressBarControl1.Position = 0
         ProgressBarControl1.Properties.Maximum = 100
         lblPrintingLabels.Text = ""
-        ' The form is usable again once the item list has loaded.
-        Me.Enabled = False
         bgwRetrieveRFIDTable.RunWorkerAsync()
 
         _shiftManager = ShiftManager.Create(App.Configuration.ShiftsYamlPath, App.Configuration.IsTicklerMode, App.Configuration.DatabasePath)

@@ -33,7 +33,7 @@ Public Class OptionsTests
                           End Sub)
             form.mnuOptions.PerformClick()
             Assert.Equal(otherField, App.Configuration.ReaderPort)
-            Station.WaitFor(Function() form.lblReaderStatus.Text.Contains("other.txt"))
+            Station.WaitFor(Function() form.lblReaderStatus.Text.Contains("other.txt") AndAlso Not form.Timer1.Enabled)
             Station.WaitFor(Function() form.lblPrinterStatus.Text.Contains("Online"))
             form.txtPrintItemNumber.Text = "P1000001"
             form.btnPrintStart.PerformClick()

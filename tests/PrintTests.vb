@@ -20,7 +20,8 @@ Public Class PrintTests
             Assert.Equal("Label 3 of 3", form.lblPrintingLabels.Text)
             Assert.Equal(App.Configuration.SyviTraLabelPrinter_PrintCommandComplete, form.lblPrintStatus.Text)
             Assert.Equal(7, form.lblIcon.ImageIndex)
-            ' The answer closes the run and the tab is ready for the next one.
+            ' The answer closes the run and the tab is ready for the next one, as the form validates.
+            form.txtSerialNumberManufacturer.Text = "SN12345"
             form.btnPrintStatusResume.PerformClick()
             Assert.False(form.pnlPrintStatusNotification.Visible)
             Assert.True(form.btnPrintStart.Enabled)
@@ -34,6 +35,10 @@ Public Class PrintTests
             Assert.Equal(2, station.Printer.Printed.Count)
             Assert.Equal(Drawing.Color.Red, station.Form.lblPrintStatus.ForeColor)
             Assert.Equal(App.Configuration.SyviTraLabelPrinter_PrintTagFailure, station.Form.lblPrintStatus.Text)
+            ' A serial number shorter than four characters keeps Print from being offered again.
+            station.Form.txtSerialNumberManufacturer.Text = "SN1"
+            station.Form.btnPrintStatusResume.PerformClick()
+            Assert.False(station.Form.btnPrintStart.Enabled)
         End Using
     End Sub
 

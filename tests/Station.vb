@@ -28,7 +28,7 @@ Friend Class Station
         Printer.Start()
         Form = New frmMain()
         Form.Show()
-        WaitFor(Function() Form.Enabled)
+        WaitFor(Function() Not Form.ppLoading.Visible)
     End Sub
 
     Public ReadOnly Property FieldFile As String

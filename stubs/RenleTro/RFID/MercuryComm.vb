@@ -56,12 +56,17 @@ Namespace RenleTro.RFID.ThingMagic
         Private ReadOnly mPasswords As New Dictionary(Of String, UInt16())
 
         ''' <summary>Connects when the file named by the port exists.</summary>
+        Private Const ProbeTimeout_ms As Integer = 250
+
         Public Function Connect(portName As String, Optional baud As Integer = 115200) As Boolean
             Disconnect()
             If File.Exists(portName) AndAlso baud > 0 Then
                 mFile = portName
                 mBaud = baud
                 mInfo = New ReaderInformation(mFile, mBaud, mRegion)
+            Else
+                ' A reader that does not answer is given up only after the probe's timeout.
+                Thread.Sleep(ProbeTimeout_ms)
             End If
             Return Linked()
         End Function
