@@ -73,8 +73,8 @@ Partial Public Class frmMain
         Dim DRList As List(Of DialogResult) = GetDialogResults(_messageButtons)
         Dim DefaultIndex As Integer = GetDefaultButtonIndex(_messageDefaultButton)
 
-        ' Buttons fill from the right. With OK only, the offset is 3 - 1 = 2, so btnPrintStatusResume shows the
-        ' OK text. At most three results are ever returned, so the offset is never negative.
+        ' Buttons fill from the right. With OK only, the offset is 3 - 1 = 2, so btnPrintStatusResume
+        ' shows the OK text. At most three results are ever returned, so the offset is never negative.
         Dim ButtonOffset As Integer = AllButtons.Length - DRList.Count
 
         For i As Integer = 0 To DRList.Count - 1

@@ -37,6 +37,21 @@ Public Class ValidationTests
     End Sub
 
     <Fact>
+    Public Sub ReprintRangeStartsReprintModeInstead()
+        Using station As New Station(Items)
+            Dim form As frmMain = station.Form
+            form.XtraTabControl1.SelectedTabPageIndex = 1
+            form.txtFromLabel.Text = "1"
+            form.txtToLabel.Text = "5"
+            form.txtValidateItemNumber.Text = "P1000001"
+            Station.WaitFor(Function() form.btnValidateTagsStartStop.Enabled)
+            form.btnValidateTagsStartStop.PerformClick()
+            Assert.Equal("", form.txtFromLabel.Text & form.txtToLabel.Text)
+            Assert.False(form.txtValidateItemNumber.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MatchingPairPassesAndCountsARepeatOnce()
         Using station As Station = StartLabelMode()
             Dim form As frmMain = station.Form
