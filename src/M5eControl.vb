@@ -31,8 +31,8 @@ Public Class M5eControl
 
     Protected mTxPower_dBm As Double
     Protected Const KILL_PASSWORD As UInt32 = &HDEADC0DEUI
-    ' kill password words (placeholder)
-    Protected Shared ReadOnly KILL_PASSWORD_ARRAY() As UInt16 = {&H0US, &H0US}
+    ' KILL_PASSWORD as the two words of the reserved bank, high word first.
+    Protected Shared ReadOnly KILL_PASSWORD_ARRAY() As UInt16 = {CUShort(KILL_PASSWORD >> 16), CUShort(KILL_PASSWORD And &HFFFFUI)}
     Protected mGen2StartingQ As Byte
     Protected mGen2Session As C1G2.Session
     Protected mGen2Target As C1G2.Target
@@ -406,9 +406,10 @@ Public Class M5eControl
     End Sub
 
     Public Sub StartReWriteTag(ByVal TimeOut_ms As Integer, ByVal TagData() As UInt16)
-
+        ' The EPC words, such as those of a killed tag, are written to the tag now in the field.
+        Dim WTR As New WriteTagRequest(CUShort(Antennas.IANT_1), AWCTag.Decode(String.Concat(TagData.Select(Function(w) w.ToString("X4")))), True, CUShort(TimeOut_ms))
         mProcessTimeOut_ms = TimeOut_ms
-        mEventQueue.Enqueue(New CtrlEvent(CtrlEventId.ReWriteTagStart, TagData))
+        mEventQueue.Enqueue(New CtrlEvent(CtrlEventId.ReWriteTagStart, WTR))
     End Sub
     Public Function StopWriteTagWithWait(Optional ByVal Timeout_ms As Integer = 1500) As Boolean
 
@@ -916,7 +917,7 @@ Public Class M5eControl
             rVal = Me.mMercuryComm.ClearTagBuffer()
             rVal = Me.mMercuryComm.ReadTagsEpc(Timeout_ms, rVal_TagCount)
             If (rVal) Then
-                If (rVal_TagCount > 1) Then
+                If (rVal_TagCount > 0) Then
                     rVal = Me.mMercuryComm.GetTagsEpc(MetaDataFlags.NONE, TagList)
                 End If
             Else
@@ -972,7 +973,7 @@ Public Class M5eControl
             End If
 
         Catch ex As Exception
-
+            rVal = False
         End Try
 
         Return rVal
@@ -1024,7 +1025,7 @@ Public Class M5eControl
 
                 IAwcTagToWrite = TryCast(TagReadList.Item(0).EPCData, IAWCTag)
                 ' WTR.TagData must implement IAWCTag. Otherwise CType throws InvalidCastException,
-                ' which ProcessWriteTag catches and discards.
+                ' which ProcessWriteTag catches as a failed write.
                 Dim IAWCTagWTR As IAWCTag = CType(WTR.TagData, RenleTro.CabineTRACK.AWC.IAWCTag)
 
                 ' If the read tag's EPCData is not an IAWCTag, WTR.TagData is written unchanged.
@@ -1120,10 +1121,12 @@ Public Class M5eControl
                             Else
                                 WTR.ErrorMsg = "Tid of new Tag: the same tag already exists - writing is replacement!"
                                 WTR.WriteSuccess = False
+                                rVal = False
                             End If
 
                         Else
                             WTR.ErrorMsg = "Tid of new Tag: Already exists"
+                            rVal = False
                         End If
                     End If
 

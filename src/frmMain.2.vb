@@ -137,7 +137,9 @@ Partial Public Class frmMain
     Private Sub OnPrintClick(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim item As ItemRecord = Nothing
 
-        Dim found As Boolean = TryGetItem(txtPrintItemNumber.Text, item)
+        ' The item is looked up as ValidateItemNum found it, without surrounding spaces.
+        Dim found As Boolean = TryGetItem(txtPrintItemNumber.Text.Trim(), item)
+        If Not found Then Return
         _printRun = New PrintRun(item.ItemNumber, item.Description, item.Dimensions, item.OLFPartNumber,
         CInt(Val(txtPrintQty.Text)))
         UpdateControlState()
@@ -173,7 +175,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub OnCheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        ApplyPrintingState(True)
+        ' The cancel button clears the item as a checked box does; an unchecked box revalidates it.
+        ApplyPrintingState(sender IsNot FullPrintAgainCheck OrElse FullPrintAgainCheck.Checked)
     End Sub
 
     Private Sub ApplyPrintingState(ByVal isChecked As Boolean)

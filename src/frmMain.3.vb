@@ -104,7 +104,7 @@ Partial Public Class frmMain
                             Item.Description = s(1)
                             Item.Dimensions = s(2)
                             If (Item.Dimensions.Length > 200) Then
-                                Dim InvestigationSubstring As String = Item.Dimensions.Substring(200, 20)
+                                Dim InvestigationSubstring As String = Item.Dimensions.Substring(200, Math.Min(20, Item.Dimensions.Length - 200))
                             End If
                             If (s.Length >= 4) Then
                                 Item.OLFPartNumber = s(3)

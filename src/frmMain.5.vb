@@ -232,7 +232,9 @@ Partial Public Class frmMain
 
             ' The reader is closed if it has lost its connection or its port no longer matches the
             ' setting. The next check then reopens it on the configured port, which also covers a
-            ' reader that was never open.
+            ' reader that was never open. Without a reader control, as after a load that stopped
+            ' before it was made, there is nothing more to apply.
+            If _controlHandle Is Nothing Then Return
             If _controlHandle.IsOpen Then
                 If Not IsReaderConnected OrElse String.Compare(_controlHandle.ComPort, App.Configuration.ReaderPort, True) <> 0 Then
                     _controlHandle.Disconnect(0)

@@ -14,8 +14,9 @@ Partial Public Class frmMain
         MyBase.OnFormClosing(e)
 
         ' The scanner engine is shut down here, separately from the printer and RFID reader, which
-        ' go to ExitApplication as ThreadManager instances.
-        _barcodeEngine.Kill()
+        ' go to ExitApplication as ThreadManager instances. It is Nothing when the load stopped
+        ' before the scanner was connected.
+        If _barcodeEngine IsNot Nothing Then _barcodeEngine.Kill()
 
         ExitApplication(0, New ThreadManager() {_printerControl, _controlHandle})
 
@@ -133,7 +134,7 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             ' A failure here is logged and swallowed, so loading carries on without a scanner.
-            App.LogException(LogLevel.Error Or LogLevel.Fatal, "{0} Caught an unhandled exception: {1}", Me.Name, "", ex.ToString())
+            App.LogException(LogLevel.Error Or LogLevel.Fatal, "{0} Caught an unhandled exception: {1}", Me.Name, ex.ToString())
         End Try
 
     End Sub
@@ -150,7 +151,7 @@ Partial Public Class frmMain
             _barcodeEngine.Kill()
 
         Catch ex As Exception
-            App.LogException(LogLevel.Error Or LogLevel.Fatal, "{0} Caught an unhandled exception: {1}", Me.Name, "", ex.ToString())
+            App.LogException(LogLevel.Error Or LogLevel.Fatal, "{0} Caught an unhandled exception: {1}", Me.Name, ex.ToString())
         End Try
     End Sub
 

@@ -2,7 +2,9 @@ Public Class ItemListTests
 
     <Fact>
     Public Sub LoadKeepsGoodRowsSkipsMalformedAndKeepsFirstOfARepeat()
-        Dim items As String = "P1000001,Door,600x400,OLF-1,0" & vbLf &
+        ' Dimensions a little over 200 characters long do not stop the load.
+        Dim items As String = "P1000004,Long panel," & New String("x"c, 210) & ",OLF-4,0" & vbLf &
+                              "P1000001,Door,600x400,OLF-1,0" & vbLf &
                               "P1000002,Broken row,600x400,OLF-2,x" & vbLf &
                               "P1000003,Short row" & vbLf &
                               "P1000001,Second door,600x400,OLF-9,0" & vbLf

@@ -44,6 +44,29 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub StationWhoseLoadStoppedStillTakesOptionsAndCloses()
+        ' The host reports the failed load and keeps the form open, as Windows does on 64 bits.
+        Dim failures As New List(Of Exception)
+        Dim report As New Threading.ThreadExceptionEventHandler(Sub(sender, e) failures.Add(e.Exception))
+        Dim shifts As String = App.Configuration.ShiftsYamlPath
+        AddHandler Application.ThreadException, report
+        App.Configuration("ShiftsYamlPath") = "missing.yaml"
+        Try
+            Using station As New Station("P1000001,Door,600x400,OLF-1,0" & vbLf)
+                Dim printer As ThreadManager = CType(GetType(frmMain).GetField("_printerControl", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(station.Form), ThreadManager)
+                AnswerOptions(Sub(options) Return)
+                station.Form.mnuOptions.PerformClick()
+                station.Form.Close()
+                Assert.False(printer.IsRunning)
+                Assert.IsType(Of FileNotFoundException)(failures.Single())
+            End Using
+        Finally
+            App.Configuration("ShiftsYamlPath") = shifts
+            RemoveHandler Application.ThreadException, report
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ClosingStopsTheReaderAndThePrinter()
         Using station As New Station("P1000001,Door,600x400,OLF-1,0" & vbLf)
             Dim controls As ThreadManager() = {"_controlHandle", "_printerControl"}.Select(

@@ -2,8 +2,8 @@ Public Class PrintTests
 
     Private Const Items As String = "P1000001,Door,600x400,OLF-1,0" & vbLf
 
-    Private Shared Sub StartRun(ByVal form As frmMain, ByVal quantity As Integer)
-        form.txtPrintItemNumber.Text = "P1000001"
+    Private Shared Sub StartRun(ByVal form As frmMain, ByVal quantity As Integer, Optional ByVal itemNumber As String = "P1000001")
+        form.txtPrintItemNumber.Text = itemNumber
         form.txtPrintQty.Text = quantity.ToString()
         form.btnPrintStart.PerformClick()
         Station.WaitFor(Function() form.pnlPrintStatusNotification.Visible)
@@ -25,6 +25,14 @@ Public Class PrintTests
             form.btnPrintStatusResume.PerformClick()
             Assert.False(form.pnlPrintStatusNotification.Visible)
             Assert.True(form.btnPrintStart.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ItemNumberWithATrailingSpacePrints()
+        Using station As New Station(Items)
+            StartRun(station.Form, 1, "P1000001 ")
+            Assert.Single(station.Printer.Printed)
         End Using
     End Sub
 

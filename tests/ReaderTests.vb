@@ -1,5 +1,6 @@
 Imports RenleTro.CabineTRACK.AWC
 Imports RenleTro.RFID.ThingMagic
+Imports RenleTro.RFID.EPCglobal.TDS
 
 Public Class ReaderTests
     Implements IDisposable
@@ -44,6 +45,14 @@ Public Class ReaderTests
             End Sub)
         Assert.Equal({"T1", "T2"}, tags.Select(Function(t) t.TID).OrderBy(Function(t) t))
         Assert.Equal("P1000001", CType(tags.Single(Function(t) t.TID = "T1").EPCData, IAWCTag).PartNumber)
+        ' A single tag is reported as well.
+        Field("T1 " & Door & " 1")
+        tags = Await(Of List(Of C1G2.RFIDTag))(
+            Sub(done)
+                AddHandler mReader.RFIDTagsRead, Sub(sender, list) done(list)
+                mReader.ReadTag()
+            End Sub)
+        Assert.Equal("T1", tags.Single().TID)
     End Sub
 
     <Fact>
@@ -68,6 +77,13 @@ Public Class ReaderTests
             End Sub)
         Assert.StartsWith("More than 1 Tag", message)
         Assert.DoesNotContain(Door, File.ReadAllText(mField))
+        ' Data that is not an AWC tag fails the write.
+        Field("T1 E2001234567890ABCDEF0000 1")
+        Assert.False(Await(Of Boolean)(
+            Sub(done)
+                AddHandler mReader.WriteDataResponse, Sub(sender, ok, wtr) done(ok)
+                mReader.StartWriteTag(2000, New EPCEncoding("E2001234567890ABCDEF0001"))
+            End Sub))
     End Sub
 
     <Fact>
@@ -87,6 +103,14 @@ Public Class ReaderTests
             End Sub)
         Assert.Equal(Door, String.Concat(killed.Select(Function(w) w.ToString("X4"))))
         Assert.DoesNotContain("T1", File.ReadAllText(mField))
+        ' The killed tag's EPC is rewritten onto the tag that replaces it.
+        Field("T2 E2001234567890ABCDEF0000 1")
+        Assert.True(Await(Of Boolean)(
+            Sub(done)
+                AddHandler mReader.WriteDataResponse, Sub(sender, ok, wtr) done(ok)
+                mReader.StartReWriteTag(2000, killed)
+            End Sub))
+        Assert.Contains("T2 " & Door & " 1", File.ReadAllText(mField))
     End Sub
 
     <Fact>

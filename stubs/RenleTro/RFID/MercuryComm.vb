@@ -237,11 +237,15 @@ Namespace RenleTro.RFID.ThingMagic
             Return True
         End Function
 
-        ''' <summary>Kills (removes from the file) every tag the filter matches; fails when none does.</summary>
+        ''' <summary>
+        ''' Kills (removes from the file) every tag the filter matches; fails when none does, or when one
+        ''' of them has a zero kill password, since a Gen2 tag with a zero kill password cannot be killed.
+        ''' </summary>
         Public Function KillTag(antennas As UInteger, filter As SelectFilter) As Boolean
             Dim lines As List(Of String) = Nothing
             Dim hits = Matching(antennas, filter, lines)
             If hits Is Nothing Then Return False
+            If Not Result(hits.All(Function(h) mPasswords.ContainsKey(h.Tag.TID) AndAlso mPasswords(h.Tag.TID).Take(2).Any(Function(w) w <> 0))) Then Return False
             For Each h In hits.OrderByDescending(Function(x) x.Line)
                 lines.RemoveAt(h.Line)
             Next
