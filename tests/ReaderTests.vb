@@ -35,23 +35,23 @@ Public Class ReaderTests
         Return result
     End Function
 
-    <Fact>
-    Public Sub ReadsTheTagsInItsField()
-        Field("T1 " & Door & " 1", "T2 E2001234567890ABCDEF0000 2")
-        Dim tags As List(Of C1G2.RFIDTag) = Await(Of List(Of C1G2.RFIDTag))(
+    Private Function Read() As List(Of C1G2.RFIDTag)
+        Return Await(Of List(Of C1G2.RFIDTag))(
             Sub(done)
                 AddHandler mReader.RFIDTagsRead, Sub(sender, list) done(list)
                 mReader.ReadTag()
             End Sub)
+    End Function
+
+    <Fact>
+    Public Sub ReadsTheTagsInItsField()
+        Field("T1 " & Door & " 1", "T2 E2001234567890ABCDEF0000 2")
+        Dim tags As List(Of C1G2.RFIDTag) = Read()
         Assert.Equal({"T1", "T2"}, tags.Select(Function(t) t.TID).OrderBy(Function(t) t))
         Assert.Equal("P1000001", CType(tags.Single(Function(t) t.TID = "T1").EPCData, IAWCTag).PartNumber)
         ' A single tag is reported as well.
         Field("T1 " & Door & " 1")
-        tags = Await(Of List(Of C1G2.RFIDTag))(
-            Sub(done)
-                AddHandler mReader.RFIDTagsRead, Sub(sender, list) done(list)
-                mReader.ReadTag()
-            End Sub)
+        tags = Read()
         Assert.Equal("T1", tags.Single().TID)
     End Sub
 
