@@ -1,9 +1,6 @@
 Imports System.ComponentModel
 Imports System.IO
 Imports RenleTro.CabineTRACK.AWC
-Imports RenleTro.RFID.ThingMagic.TagReading
-Imports RenleTro.RFID.EPCglobal.TagReading
-
 
 Partial Public Class frmMain
     Inherits Form

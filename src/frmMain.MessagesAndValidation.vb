@@ -1,14 +1,8 @@
 Imports System.IO.Ports
 Imports RenleTro
-Imports RenleTro.Apex
-
-Imports RenleTro.CabineTRACK.CALVENEX
-
 Imports RenleTro.RFID
 Imports RenleTro.RFID.EPCglobal
 Imports RenleTro.RFID.ThingMagic
-
-Imports Newtonsoft.Json
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form

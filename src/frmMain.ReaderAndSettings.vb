@@ -8,8 +8,6 @@ Imports RenleTro.RFID.EPCglobal
 Imports RenleTro.RFID.ThingMagic
 Imports RenleTro.RFID.ThingMagic.C1G2
 Imports RenleTro.Zebra.BarcodeEngine
-Imports RenleTro.Zebra.BarcodeEngine.Commands.LPL
-Imports Westwind.Utilities.Data
 
 Partial Public Class frmMain
     Inherits Form
