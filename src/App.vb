@@ -30,14 +30,3 @@ Friend Module App
     End Sub
 
 End Module
-
-''' <summary>
-''' The display texts, which the settings hold.
-''' </summary>
-Friend Module Strings
-
-    Public Function Trans() As My.MySettings
-        Return My.Settings
-    End Function
-
-End Module

@@ -127,7 +127,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub UpdateShiftLabel()
-        lblCurrentShift.Text = String.Format(Strings.Trans().ActiveShiftDisplay, _shiftManager.ID.ToString(), _shiftManager.Name)
+        lblCurrentShift.Text = String.Format(My.Settings.ActiveShiftDisplay, _shiftManager.ID.ToString(), _shiftManager.Name)
         ' Scans are taken once a shift is known.
         If _runMode = RunModes.WaitingToDetermineShift AndAlso _shiftManager.ID <> 0 Then SetRunMode(RunModes.operational)
     End Sub
@@ -135,7 +135,7 @@ Partial Public Class frmMain
 
     Private Sub UpdateReaderStatus()
         Dim isConnected As Boolean = False
-        Dim connectionString As String = Strings.Trans().DisabledControlDisplayString
+        Dim connectionString As String = My.Settings.DisabledControlDisplayString
 
         ' Without a reader, the status shows the disabled text and the disconnected color.
         If Not _controlHandle Is Nothing Then
@@ -143,7 +143,7 @@ Partial Public Class frmMain
             connectionString = _controlHandle.ComPort
         End If
 
-        lblReaderStatus.Text = String.Format(Strings.Trans().DisplayReaderStatus, connectionString)
+        lblReaderStatus.Text = String.Format(My.Settings.DisplayReaderStatus, connectionString)
 
         lblReaderStatus.BackColor = If(isConnected, _accentColor, _disconnectedColor)
         ' While disconnected, Timer1 makes the label blink.
@@ -165,7 +165,7 @@ Partial Public Class frmMain
 
         ' The options dialog opens only when initialized comes back False. Otherwise this returns
         ' without changing anything.
-        settingsSet = TrySetUserSettings(App.Configuration.UserSettings, initialized)
+        settingsSet = TrySetUserSettings(App.Configuration, initialized)
 
         If initialized Then
             Return

@@ -23,14 +23,14 @@ Partial Public Class frmMain
         If _runMode = RunModes.operational Then
             ' Only one prefix is stripped, and CS1 is checked before CS0. This lets the item and
             ' workstation checks below see the bare code.
-            If Barcode.StartsWith(Configuration.Settings.BarcodeMatchCS1) Then
-                Barcode = Barcode.Substring(Configuration.Settings.BarcodeMatchCS1.Length)
-            ElseIf Barcode.StartsWith(Configuration.Settings.BarcodeMatchCS0) Then
-                Barcode = Barcode.Substring(Configuration.Settings.BarcodeMatchCS0.Length)
+            If Barcode.StartsWith(My.Settings.BarcodeMatchCS1) Then
+                Barcode = Barcode.Substring(My.Settings.BarcodeMatchCS1.Length)
+            ElseIf Barcode.StartsWith(My.Settings.BarcodeMatchCS0) Then
+                Barcode = Barcode.Substring(My.Settings.BarcodeMatchCS0.Length)
             End If
 
             'First check if this is an item barcode
-            If Barcode.StartsWith(Configuration.Settings.BarcodeMatchItem) Then
+            If Barcode.StartsWith(My.Settings.BarcodeMatchItem) Then
                 Select Case XtraTabControl1.SelectedTabPageIndex
                     Case 0
                         txtPrintItemNumber.Text = Barcode
@@ -40,7 +40,7 @@ Partial Public Class frmMain
             End If
 
             'This is the workstation barcode
-            If Barcode.StartsWith(Configuration.Settings.CT_MAC_ComputerBarcode) Then
+            If Barcode.StartsWith(My.Settings.CT_MAC_ComputerBarcode) Then
                 Select Case XtraTabControl1.SelectedTabPageIndex
                     Case 0
                         txtComputerBarcode.Text = Barcode
@@ -66,13 +66,13 @@ Partial Public Class frmMain
         ' Empty text fails silently, with no message box.
         If String.IsNullOrEmpty(Ctrl.Text) Then Return False
         Dim strItemNum As String = Ctrl.Text.Trim()
-        If strItemNum.StartsWith(Configuration.Settings.BarcodeMatchItem) Then
+        If strItemNum.StartsWith(My.Settings.BarcodeMatchItem) Then
             Dim item As ItemRecord = Nothing
             If (TryGetItem(strItemNum, item)) Then
                 lblPrintItemDescription.Text = GetItemDescription(item)
                 If item.ProcessCode = CabineTRACK.Constants.ProcessCodes.DoNotUse Then
-                    MessageBox.Show(Configuration.Settings.CT_MAC_ItemCode4_1Msg,
-                                    Configuration.Settings.CT_MAC_ItemCode4_2Msg, MessageBoxButtons.OK,
+                    MessageBox.Show(My.Settings.CT_MAC_ItemCode4_1Msg,
+                                    My.Settings.CT_MAC_ItemCode4_2Msg, MessageBoxButtons.OK,
                                     MessageBoxIcon.Error)
                     Return False
                 Else
@@ -146,12 +146,12 @@ Partial Public Class frmMain
 
         _tagManager.ItemNumber = _printRun.ItemNumber
         btnPrintStart.Enabled = False
-        btnPrintPause.Text = Configuration.Settings.ConsoleToggleMiscCaption
+        btnPrintPause.Text = My.Settings.ConsoleToggleMiscCaption
         btnPrintCancel.Enabled = True
         ' The progress bar is reset and sized to the run quantity before the first job is sent.
         ProgressBarControl1.Position = 0
         ProgressBarControl1.Properties.Maximum = _printRun.PrintQuantity
-        lblPrintingLabels.Text = String.Format(Configuration.Settings.ConsoleLabelTextLabel, _printRun.PrintQuantity)
+        lblPrintingLabels.Text = String.Format(My.Settings.ConsoleLabelTextLabel, _printRun.PrintQuantity)
 
         ' A new run always starts at the Misc level, and its first job goes out at once.
         _printingLevel = PrintingLevel.Misc
@@ -166,11 +166,11 @@ Partial Public Class frmMain
         Select Case _printingLevel
             Case PrintingLevel.Misc
                 _printingLevel = PrintingLevel.Carton
-                btnPrintPause.Text = Configuration.Settings.ConsoleToggleCartonCaption
+                btnPrintPause.Text = My.Settings.ConsoleToggleCartonCaption
             Case PrintingLevel.Carton
                 _printingLevel = PrintingLevel.Misc
                 SendPrintJob()
-                btnPrintPause.Text = Configuration.Settings.ConsoleToggleMiscCaption
+                btnPrintPause.Text = My.Settings.ConsoleToggleMiscCaption
         End Select
     End Sub
 
@@ -198,9 +198,9 @@ Partial Public Class frmMain
             bOnline = _printerControl.IsOpen
         End If
 
-        Dim message As String = String.Format(Configuration.Settings.AppPrinterStatusCaption,
-                                              If(bOnline, Configuration.Settings.AppOnlineCaption,
-                                                 Configuration.Settings.AppOfflineCaption))
+        Dim message As String = String.Format(My.Settings.AppPrinterStatusCaption,
+                                              If(bOnline, My.Settings.AppOnlineCaption,
+                                                 My.Settings.AppOfflineCaption))
         lblPrinterStatus.Text = message
         lblPrinterStatus.BackColor = If(bOnline, _accentColor, _disconnectedColor)
     End Sub
@@ -212,9 +212,9 @@ Partial Public Class frmMain
             bOnline = _barcodeEngine.ScannerCount > 0
         End If
 
-        Dim message As String = String.Format(Configuration.Settings.AppScannerStatusCaption,
-                                              If(bOnline, Configuration.Settings.AppOnlineCaption,
-                                                 Configuration.Settings.AppOfflineCaption))
+        Dim message As String = String.Format(My.Settings.AppScannerStatusCaption,
+                                              If(bOnline, My.Settings.AppOnlineCaption,
+                                                 My.Settings.AppOfflineCaption))
         lblBarcodeStatus.Text = message
         lblBarcodeStatus.BackColor = If(bOnline, _accentColor, _disconnectedColor)
     End Sub

@@ -63,7 +63,7 @@ Partial Public Class frmMain
         lblPrintingLabels.Text = ""
         bgwRetrieveRFIDTable.RunWorkerAsync()
 
-        _shiftManager = ShiftManager.Create(App.Configuration.ShiftsYamlPath, App.Configuration.IsTicklerMode, App.Configuration.DatabasePath)
+        _shiftManager = ShiftManager.Create(App.Configuration.ShiftsYamlPath, Not App.Configuration.IsLiveMode, App.Configuration.DatabasePath)
 
         AddHandler _shiftManager.OnShiftChange, AddressOf OnShiftChanged
         _tagManager = TagManager.Create(_shiftManager)
@@ -91,9 +91,9 @@ Partial Public Class frmMain
         AddHandler _controlHandle.ReaderInformationChange, AddressOf OnReaderInformationChanged
         AddHandler _controlHandle.StatusChange, AddressOf OnRfidStatusChanged
         AddHandler _controlHandle.RFIDTagsRead, AddressOf OnRfidTagsRead
-        _controlHandle.ComPort = App.Configuration.RfidComPort
+        _controlHandle.ComPort = App.Configuration.ReaderPort
         _controlHandle.Antenna = Antennas.Antenna1
-        _controlHandle.TxPower = App.Configuration.RfidReadPower
+        _controlHandle.TxPower = App.Configuration.Reader
         _controlHandle.Start()
 
         _scanValidator = FormValidator.Create()
