@@ -710,7 +710,7 @@ Public Class M5eControl
         ' The serial number takes priority. The ComPort and SerialNumber setters each clear the
         ' other, so normally only one is set.
         If Not String.IsNullOrEmpty(mSerialNumber) Then
-            ComPort = DetectM5eCommPort(Me.mSerialNumber, Baudrate)
+            ComPort = DetectM5eBySerialNumber(Me.mSerialNumber, Baudrate)
         ElseIf Not String.IsNullOrEmpty(mComPort) Then
             ComPort = DetectM5eComPort(Me.mComPort, Baudrate)
         Else
@@ -773,7 +773,7 @@ Public Class M5eControl
         End If
     End Function
 
-    Private Function DetectM5eCommPort(ByVal SerialNumber As String, ByRef Baudrate As Integer) As String
+    Private Function DetectM5eBySerialNumber(ByVal SerialNumber As String, ByRef Baudrate As Integer) As String
         If (mMercuryComm Is Nothing) Then
             mMercuryComm = New MercuryComm
         Else

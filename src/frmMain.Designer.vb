@@ -23,7 +23,7 @@ Partial Class frmMain
     Private _barcodeEngine As Global.RenleTro.Zebra.BarcodeEngine.BarcodeEngine
     Private _currentScanner As Global.RenleTro.Zebra.BarcodeEngine.scanner = Nothing
     Private _scanValidator As Global.RenleTro.Windows.Forms.FormValidator
-    Private _controlHandle As M5eControl
+    Private _readerControl As M5eControl
     Private _formValidator As Global.RenleTro.Windows.Forms.FormValidator
     Private _printerControl As PrinterControl
     Private _shiftManager As ShiftManager
@@ -34,10 +34,10 @@ Partial Class frmMain
     Private _runMode As RunModes
     Private _isBusy As Boolean
     Private _actionButton As System.Windows.Forms.Button
-    Private _labelSource As String
-    Private _firstLabelIndex As Integer
-    Private _lastLabelIndex As Integer
-    Private _pendingLabels As List(Of String)
+    Private _validationItemNumber As String
+    Private _passCount As Integer
+    Private _failCount As Integer
+    Private _countedTags As List(Of String)
     Private _currentTag As Global.RenleTro.CabineTRACK.AWC.IAWCTag
     Private _scanCount As Integer
 
@@ -131,7 +131,7 @@ Partial Class frmMain
     Friend WithEvents txtFromLabel As System.Windows.Forms.TextBox
     Friend WithEvents lblToLabel As System.Windows.Forms.Label
     Friend WithEvents txtToLabel As System.Windows.Forms.TextBox
-    Friend WithEvents btnZebraCaptualDataconnection As System.Windows.Forms.Button
+    Friend WithEvents btnZebraCaptureDataConnection As System.Windows.Forms.Button
     Friend WithEvents btnM5eConnection As System.Windows.Forms.Button
     Friend WithEvents btnPrinterConnection As System.Windows.Forms.Button
 End Class

@@ -12,7 +12,7 @@ Partial Class frmMain
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
         Me.lblVersion = New System.Windows.Forms.Label()
         Me.lblCurrentShift = New System.Windows.Forms.Label()
-        Me.btnZebraCaptualDataconnection = New System.Windows.Forms.Button()
+        Me.btnZebraCaptureDataConnection = New System.Windows.Forms.Button()
         Me.lblBarcodeStatus = New System.Windows.Forms.Label()
         Me.btnM5eConnection = New System.Windows.Forms.Button()
         Me.lblReaderStatus = New System.Windows.Forms.Label()
@@ -1333,7 +1333,7 @@ Partial Class frmMain
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 80.0!))
         Me.TableLayoutPanel1.Controls.Add(Me.lblVersion, 0, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.lblCurrentShift, 1, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.btnZebraCaptualDataconnection, 2, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.btnZebraCaptureDataConnection, 2, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.lblBarcodeStatus, 3, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.btnM5eConnection, 4, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.lblReaderStatus, 5, 0)
@@ -1364,10 +1364,10 @@ Partial Class frmMain
         Me.lblCurrentShift.Text = ""
         Me.lblCurrentShift.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'btnZebraCaptualDataconnection
+        'btnZebraCaptureDataConnection
         '
-        Me.btnZebraCaptualDataconnection.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.btnZebraCaptualDataconnection.Name = "btnZebraCaptualDataconnection"
+        Me.btnZebraCaptureDataConnection.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btnZebraCaptureDataConnection.Name = "btnZebraCaptureDataConnection"
         '
         'lblBarcodeStatus
         '

@@ -10,7 +10,7 @@ Partial Public Class frmMain
     Private Sub HandleDialogButtonClick(sender As Object, e As EventArgs)
 
         ' Each visible button's Tag carries its DialogResult, set in CreateDialogButtons.
-        Dim ResultType As DialogResult = _ScanDialog_GetDialogResult(CType(sender, DevExpress.XtraEditors.SimpleButton))
+        Dim ResultType As DialogResult = GetButtonDialogResult(CType(sender, DevExpress.XtraEditors.SimpleButton))
 
         Select Case _printingLevel
 
@@ -224,22 +224,22 @@ Partial Public Class frmMain
         ' The mode guard makes a second call a no-op once the mode is no longer LabelSetup.
         If _runMode = RunModes.LabelSetup Then
 
-            _labelSource = txtValidateItemNumber.Text
+            _validationItemNumber = txtValidateItemNumber.Text
             ' Both label counters restart at 0 and the pending list is emptied for each new
             ' source.
-            _firstLabelIndex = 0
-            _lastLabelIndex = 0
-            _pendingLabels.Clear()
+            _passCount = 0
+            _failCount = 0
+            _countedTags.Clear()
 
-            lblValidatePassCount.Text = _firstLabelIndex.ToString()
-            lblValidateFailCount.Text = _lastLabelIndex.ToString()
+            lblValidatePassCount.Text = _passCount.ToString()
+            lblValidateFailCount.Text = _failCount.ToString()
 
             SetRunMode(RunModes.LabelPrinting)
 
             txtValidateItemNumber.Enabled = False
             btnValidateTagsStartStop.Visible = False
 
-            _controlHandle.TxPower = 3000
+            _readerControl.TxPower = 3000
 
         End If
 
@@ -251,7 +251,7 @@ Partial Public Class frmMain
 
             btnValidateTagsStartStop.Visible = False
 
-            _controlHandle.StartReadTag(System.Threading.Timeout.Infinite)
+            _readerControl.StartReadTag(System.Threading.Timeout.Infinite)
 
             lblReaderStatus.BackColor = Color.Green
             lblReaderStatus.ForeColor = Color.Black
@@ -326,10 +326,10 @@ Partial Public Class frmMain
     Private ReadOnly Property IsReaderConnected As Boolean
         Get
             ' Returns False before the reader control exists, instead of failing on Nothing.
-            If _controlHandle Is Nothing Then
+            If _readerControl Is Nothing Then
                 Return False
             End If
-            Return _controlHandle.IsConnected
+            Return _readerControl.IsConnected
         End Get
     End Property
 

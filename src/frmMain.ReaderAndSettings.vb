@@ -76,10 +76,10 @@ Partial Public Class frmMain
 
 
             ' A pair whose first tag has not been seen before adds 2 to a counter; a pair whose
-            ' first tag is already in _pendingLabels adds 1. So a new matching pair moves the
+            ' first tag is already in _countedTags adds 1. So a new matching pair moves the
             ' matched total from 4 to 6, and the same pair read again moves it to 7.
-            If Not _pendingLabels.Contains(firstTag.ToString()) Then
-                _pendingLabels.Add(firstTag.ToString())
+            If Not _countedTags.Contains(firstTag.ToString()) Then
+                _countedTags.Add(firstTag.ToString())
                 cnt = 2
             End If
 
@@ -90,24 +90,24 @@ Partial Public Class frmMain
             If (fTag Is Nothing) Then
                 lblTagData.Text = "Cannot read left tag - WRONG TAG TYPE"
                 labelColor = Color.Red
-                _lastLabelIndex += cnt
+                _failCount += cnt
             Else
                 lblValidateFullTagData.Text = fTag.ToString
                 lblTagData.Text = fTag.PartNumber
 
                 ' The part number match ignores case.
-                If String.Compare(fTag.PartNumber, _labelSource, True) = 0 Then
-                    _firstLabelIndex += cnt
+                If String.Compare(fTag.PartNumber, _validationItemNumber, True) = 0 Then
+                    _passCount += cnt
                     labelColor = Color.Green
                 Else
-                    _lastLabelIndex += cnt
+                    _failCount += cnt
                     labelColor = Color.Red
                 End If
             End If
         End If
 
-        lblValidatePassCount.Text = _firstLabelIndex.ToString()
-        lblValidateFailCount.Text = _lastLabelIndex.ToString()
+        lblValidatePassCount.Text = _passCount.ToString()
+        lblValidateFailCount.Text = _failCount.ToString()
 
         pnlObsInfo.BackColor = labelColor
 
@@ -138,9 +138,9 @@ Partial Public Class frmMain
         Dim connectionString As String = My.Settings.DisabledControlDisplayString
 
         ' Without a reader, the status shows the disabled text and the disconnected color.
-        If Not _controlHandle Is Nothing Then
+        If Not _readerControl Is Nothing Then
             isConnected = IsReaderConnected
-            connectionString = _controlHandle.ComPort
+            connectionString = _readerControl.ComPort
         End If
 
         lblReaderStatus.Text = String.Format(My.Settings.DisplayReaderStatus, connectionString)
@@ -232,21 +232,21 @@ Partial Public Class frmMain
             ' setting. The next check then reopens it on the configured port, which also covers a
             ' reader that was never open. Without a reader control, as after a load that stopped
             ' before it was made, there is nothing more to apply.
-            If _controlHandle Is Nothing Then Return
-            If _controlHandle.IsOpen Then
-                If Not IsReaderConnected OrElse String.Compare(_controlHandle.ComPort, App.Configuration.ReaderPort, True) <> 0 Then
-                    _controlHandle.Disconnect(0)
+            If _readerControl Is Nothing Then Return
+            If _readerControl.IsOpen Then
+                If Not IsReaderConnected OrElse String.Compare(_readerControl.ComPort, App.Configuration.ReaderPort, True) <> 0 Then
+                    _readerControl.Disconnect(0)
                 End If
             End If
 
-            If Not _controlHandle.IsOpen Then
-                _controlHandle.ComPort = App.Configuration.ReaderPort
-                _controlHandle.Connect()
+            If Not _readerControl.IsOpen Then
+                _readerControl.ComPort = App.Configuration.ReaderPort
+                _readerControl.Connect()
             End If
 
             ' Read power is sent to the reader only when the setting changed.
             If Not prevReader = App.Configuration.Reader Then
-                _controlHandle.TxPower = App.Configuration.Reader
+                _readerControl.TxPower = App.Configuration.Reader
             End If
 
         End Using

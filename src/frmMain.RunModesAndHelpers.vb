@@ -29,7 +29,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub ApplyRunMode()
         RefreshApplicationMenuState()
-        If _runMode = RunModes.Pairing Then _controlHandle.StartReadTag(System.Threading.Timeout.Infinite)
+        If _runMode = RunModes.Pairing Then _readerControl.StartReadTag(System.Threading.Timeout.Infinite)
     End Sub
 
     ''' <summary>
@@ -51,7 +51,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' CreateDialogButtons keeps each shown button's result in its Tag.
     ''' </summary>
-    Private Shared Function _ScanDialog_GetDialogResult(ByVal button As DevExpress.XtraEditors.SimpleButton) As DialogResult
+    Private Shared Function GetButtonDialogResult(ByVal button As DevExpress.XtraEditors.SimpleButton) As DialogResult
         Return CType(button.Tag, DialogResult)
     End Function
 

@@ -113,9 +113,9 @@ Partial Public Class frmMain
     ''' The queue drains after every label; the printer status label then shows whether the
     ''' printer is still there.
     ''' </summary>
-    Private Sub OnPrinterUnavailable(ByVal sender As PrinterControl)
+    Private Sub OnPrintQueueEmpty(ByVal sender As PrinterControl)
         If InvokeRequired Then
-            BeginInvoke(New PrinterControl.PrintQueueEmptyDelegate(AddressOf OnPrinterUnavailable), sender)
+            BeginInvoke(New PrinterControl.PrintQueueEmptyDelegate(AddressOf OnPrintQueueEmpty), sender)
         Else
             UpdatePrinterStatus()
         End If

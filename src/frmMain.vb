@@ -18,7 +18,7 @@ Partial Public Class frmMain
         ' before the scanner was connected.
         If _barcodeEngine IsNot Nothing Then _barcodeEngine.Kill()
 
-        ExitApplication(0, New ThreadManager() {_printerControl, _controlHandle})
+        ExitApplication(0, New ThreadManager() {_printerControl, _readerControl})
 
     End Sub
 
@@ -54,7 +54,7 @@ Partial Public Class frmMain
         ' lost.
         AddHandler _printerControl.ConnectionStatusChanged, AddressOf OnPrinterConnectionChanged
         AddHandler _printerControl.LabelPrinted, AddressOf OnLabelPrinted
-        AddHandler _printerControl.PrintQueueEmpty, AddressOf OnPrinterUnavailable
+        AddHandler _printerControl.PrintQueueEmpty, AddressOf OnPrintQueueEmpty
         AddHandler _printerControl.StatusChange, AddressOf OnPrinterStateChanged
         _printerControl.Start()
 
@@ -77,24 +77,24 @@ Partial Public Class frmMain
 
         _formValidator.Add(txtSerialNumberManufacturer, 4, 13, 0, True, False)
 
-        btnZebraCaptualDataconnection.Text = Nothing
+        btnZebraCaptureDataConnection.Text = Nothing
         btnPrinterConnection.Text = Nothing
         btnM5eConnection.Text = ""
         lblScanning.Text = ""
 
-        _pendingLabels = New List(Of String)()
+        _countedTags = New List(Of String)()
 
-        _controlHandle = M5eControl.Create()
+        _readerControl = M5eControl.Create()
         ' All handlers, the port, the antenna and the power are set before Start so the reader
         ' opens with this configuration.
-        AddHandler _controlHandle.ConnectionStatusChanged, AddressOf UpdateConnectionStatus
-        AddHandler _controlHandle.ReaderInformationChange, AddressOf OnReaderInformationChanged
-        AddHandler _controlHandle.StatusChange, AddressOf OnRfidStatusChanged
-        AddHandler _controlHandle.RFIDTagsRead, AddressOf OnRfidTagsRead
-        _controlHandle.ComPort = App.Configuration.ReaderPort
-        _controlHandle.Antenna = Antennas.Antenna1
-        _controlHandle.TxPower = App.Configuration.Reader
-        _controlHandle.Start()
+        AddHandler _readerControl.ConnectionStatusChanged, AddressOf UpdateConnectionStatus
+        AddHandler _readerControl.ReaderInformationChange, AddressOf OnReaderInformationChanged
+        AddHandler _readerControl.StatusChange, AddressOf OnRfidStatusChanged
+        AddHandler _readerControl.RFIDTagsRead, AddressOf OnRfidTagsRead
+        _readerControl.ComPort = App.Configuration.ReaderPort
+        _readerControl.Antenna = Antennas.Antenna1
+        _readerControl.TxPower = App.Configuration.Reader
+        _readerControl.Start()
 
         _scanValidator = FormValidator.Create()
         AddHandler _scanValidator.ControlValidated, AddressOf OnValidationItemNumValidated

@@ -69,7 +69,7 @@ Public Class OptionsTests
     <Fact>
     Public Sub ClosingStopsTheReaderAndThePrinter()
         Using station As New Station("P1000001,Door,600x400,OLF-1,0" & vbLf)
-            Dim controls As ThreadManager() = {"_controlHandle", "_printerControl"}.Select(
+            Dim controls As ThreadManager() = {"_readerControl", "_printerControl"}.Select(
                 Function(name) CType(GetType(frmMain).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(station.Form), ThreadManager)).ToArray()
             Assert.All(controls, Sub(control) Assert.True(control.IsRunning))
             station.Form.Close()
