@@ -5,23 +5,23 @@ Imports RenleTro.CabineTRACK.AWC
 Partial Public Class frmMain
     Inherits Form
 
-    Private Sub PrintRfidTag(success As Boolean, e As String)
+    Private Sub PrintRfidTag(success As Boolean, answer As String)
         ' An empty tag string is treated as a failed print command, the same as success being
         ' False.
-        If success And String.IsNullOrEmpty(e) = False Then
-            Dim l As RFIDPrintLogRecord
-            l = RFIDPrintLogRecord.Fetch(e)
-            If (l Is Nothing) Then
+        If success And String.IsNullOrEmpty(answer) = False Then
+            Dim record As RFIDPrintLogRecord
+            record = RFIDPrintLogRecord.Fetch(answer)
+            If (record Is Nothing) Then
                 Log.AddLogEntry(TrackerIDLists.RfidPrintLogsLookupFailure.LogLevel, TrackerIDLists.RfidPrintLogsLookupFailure.LogText,
-                                e)
+                                answer)
                 ' A blank record stands in for a missing log entry so the verify log below still
                 ' gets written. The RFIDStatus check then decides pass or fail.
-                l = New RFIDPrintLogRecord
+                record = New RFIDPrintLogRecord
             End If
             Log.AddLogEntry(TrackerIDLists.VerifyPrintingLog.LogLevel,
                             TrackerIDLists.VerifyPrintingLog.LogText,
-                            l.ToString())
-            If (l IsNot Nothing And l.RFIDStatus = "True") Then
+                            record.ToString())
+            If (record IsNot Nothing And record.RFIDStatus = "True") Then
                 ' The run counter only advances on a tag the print log confirms as "True".
                 _printRun.PrintedQty += 1
                 ProgressBarControl1.Value = _printRun.PrintedQty
@@ -84,7 +84,6 @@ Partial Public Class frmMain
 
         TagdataFilePath = App.Configuration.TagDataFilePath
         Dim s() As String
-        Dim LoadItemFailureCaption As String = My.Settings.frmMain_LoadItemDetailsFailured
 
         If (File.Exists(TagdataFilePath)) Then
             Dim ccFileParser As FileIO.TextFieldParser = New FileIO.TextFieldParser(TagdataFilePath)
@@ -100,9 +99,6 @@ Partial Public Class frmMain
                             Item.ItemNumber = s(0)
                             Item.Description = s(1)
                             Item.Dimensions = s(2)
-                            If (Item.Dimensions.Length > 200) Then
-                                Dim InvestigationSubstring As String = Item.Dimensions.Substring(200, Math.Min(20, Item.Dimensions.Length - 200))
-                            End If
                             If (s.Length >= 4) Then
                                 Item.OLFPartNumber = s(3)
                             End If
@@ -119,11 +115,11 @@ Partial Public Class frmMain
                 If (ccFileParser IsNot Nothing) Then ccFileParser.Dispose()
             End Try
             If (_itemRecords.Count = 0) Then
-                Dim ccResp As DialogResult = MessageBox.Show(My.Settings.frmMain_NoItemsLoadedHeaderMessage,
+                MessageBox.Show(My.Settings.frmMain_NoItemsLoadedHeaderMessage,
                My.Settings.FailurePopupCaption, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
         Else
-            Dim ccResp As DialogResult = MessageBox.Show(My.Settings.frmMain_NoItemsConfiguredHeaderMessage,
+            MessageBox.Show(My.Settings.frmMain_NoItemsConfiguredHeaderMessage,
                                                          My.Settings.FailurePopupCaption, MessageBoxButtons.OK, MessageBoxIcon.Stop)
         End If
     End Sub
@@ -138,7 +134,6 @@ Partial Public Class frmMain
     End Function
 
     Private Sub OnLoadItemsDoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
-        Dim BW As BackgroundWorker = CType(sender, BackgroundWorker)
         ' The result starts as the failure id and is reset to 0 only if the load runs to the end.
         e.Result = TrackerIDLists.ItemLoadOperation.TrackerID
         Dim ccTimer As Stopwatch = New Stopwatch
@@ -165,7 +160,7 @@ Partial Public Class frmMain
                 TrackerIDLists.ItemLoadExecutionFailure.LogText,
                 e.Error)
             ElseIf (CInt(e.Result) = TrackerIDLists.ItemLoadOperation.TrackerID) Then
-                Dim ccResp As DialogResult = MessageBox.Show(My.Settings.frmMain_ItemLoadExecutionFailureHeaderMessage, My.Settings.FailurePopupCaption, MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1, 0)
+                MessageBox.Show(My.Settings.frmMain_ItemLoadExecutionFailureHeaderMessage, My.Settings.FailurePopupCaption, MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1, 0)
             End If
         End If
     End Sub

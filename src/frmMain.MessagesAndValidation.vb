@@ -343,7 +343,7 @@ Partial Public Class frmMain
                 Dim D As New M5eControl.ConnectionStatusChangedDelegate(AddressOf UpdateConnectionStatus)
                 ' Calls back into this method on the UI thread with the same value and returns
                 ' without waiting.
-                Dim res As IAsyncResult = Me.BeginInvoke(D, New Object() {Connected})
+                Me.BeginInvoke(D, New Object() {Connected})
 
             Else
 

@@ -69,7 +69,7 @@ Partial Public Class frmMain
         ' With more than two tags the counters stay unchanged and only the warning shows. With
         ' zero or one tag the labels are cleared and the indicator is set to black.
         If (tags.Count > 2) Then
-            lblTagData.Text = String.Format("More than 2 tags detected ({0}). Only one log file and bag of boxes should be detected at a time.", tags.Count.ToString())
+            lblTagData.Text = String.Format("More than 2 tags detected ({0}). Only one log file and bag of boxes should be detected at a time.", tags.Count)
             labelColor = Color.Red
         ElseIf tags.Count = 2 Then
             Dim firstTag As RFIDTag = tags.GetTagByAntennaPort(1)
@@ -127,7 +127,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub UpdateShiftLabel()
-        lblCurrentShift.Text = String.Format(My.Settings.ActiveShiftDisplay, _shiftManager.ID.ToString(), _shiftManager.Name)
+        lblCurrentShift.Text = String.Format(My.Settings.ActiveShiftDisplay, _shiftManager.ID, _shiftManager.Name)
         ' Scans are taken once a shift is known.
         If _runMode = RunModes.WaitingToDetermineShift AndAlso _shiftManager.ID <> 0 Then SetRunMode(RunModes.operational)
     End Sub
@@ -205,7 +205,7 @@ Partial Public Class frmMain
             If String.Compare(App.Configuration.TimeZoneID, prevTimeZone, True) <> 0 Then LoadItemsFromCsv()
 
             If String.Compare(App.Configuration.PrinterName, prevPrinter, True) <> 0 Then
-                Dim disconnected As Boolean = _printerControl.Disconnect(0)
+                _printerControl.Disconnect(0)
                 _printerControl.ComPort = App.Configuration.PrinterName
                 _printerControl.Connect()
             End If

@@ -138,8 +138,7 @@ Partial Public Class frmMain
         Dim item As ItemRecord = Nothing
 
         ' The item is looked up as ValidateItemNum found it, without surrounding spaces.
-        Dim found As Boolean = TryGetItem(txtPrintItemNumber.Text.Trim(), item)
-        If Not found Then Return
+        If Not TryGetItem(txtPrintItemNumber.Text.Trim(), item) Then Return
         _printRun = New PrintRun(item.ItemNumber, item.Description, item.Dimensions, item.OLFPartNumber,
         CInt(Val(txtPrintQty.Text)))
         UpdateControlState()
@@ -189,7 +188,7 @@ Partial Public Class frmMain
         Else
             btnPrintStart.Enabled = _formValidator.Validate()
         End If
-        Dim x As Boolean = txtPrintItemNumber.Focus()
+        txtPrintItemNumber.Focus()
     End Sub
 
     Private Sub UpdatePrinterStatus()

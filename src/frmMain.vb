@@ -26,7 +26,7 @@ Partial Public Class frmMain
     Protected Overrides Sub OnLoad(e As EventArgs)
         MyBase.OnLoad(e)
 
-        lblVersion.Text = String.Format("{0}", System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.ToString())
+        lblVersion.Text = System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.ToString()
         ' Lets the version label paint before the slow logger and device setup that follows.
         Application.DoEvents()
 
@@ -117,7 +117,7 @@ Partial Public Class frmMain
         Try
             _barcodeEngine = BarcodeEngine.Create()
 
-            Dim status As Integer = _barcodeEngine.Open()
+            _barcodeEngine.Open()
 
             AddHandler _barcodeEngine.ScannerConnectionChanged, AddressOf OnScannerConnectionChanged
             AddHandler _barcodeEngine.BarcodeRead, AddressOf OnBarcodeRead

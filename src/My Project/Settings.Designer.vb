@@ -400,15 +400,6 @@ Namespace My
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("The item details could not be loaded.")>  _
-        Public ReadOnly Property frmMain_LoadItemDetailsFailured() As String
-            Get
-                Return CType(Me("frmMain_LoadItemDetailsFailured"),String)
-            End Get
-        End Property
-
-        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
-         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("No item list is configured: the item file was not found.")>  _
         Public ReadOnly Property frmMain_NoItemsConfiguredHeaderMessage() As String
             Get
