@@ -459,14 +459,13 @@ Public Class M5eControl
 
         Dim rVal As Boolean = False
 
-        Dim mm As MercuryComm = New MercuryComm
+        Dim ReaderComm As MercuryComm = New MercuryComm
 
         Try
 
-            mm.Connect(ComPort)
-            rVal = mm.IsConnected
-            mm.Disconnect()
-            mm = Nothing
+            ReaderComm.Connect(ComPort)
+            rVal = ReaderComm.IsConnected
+            ReaderComm.Disconnect()
         Catch ex As Exception
             rVal = False
         End Try
@@ -1021,32 +1020,32 @@ Public Class M5eControl
                 WTR.TagToEncode = TagReadList.Item(0)
 
                 WTR.ReadSuccess = True
-                Dim IAwcTagToWrite As IAWCTag = Nothing
+                Dim ReadAwcTag As IAWCTag = Nothing
 
-                IAwcTagToWrite = TryCast(TagReadList.Item(0).EPCData, IAWCTag)
+                ReadAwcTag = TryCast(TagReadList.Item(0).EPCData, IAWCTag)
                 ' WTR.TagData must implement IAWCTag. Otherwise CType throws InvalidCastException,
                 ' which ProcessWriteTag catches as a failed write.
-                Dim IAWCTagWTR As IAWCTag = CType(WTR.TagData, RenleTro.CabineTRACK.AWC.IAWCTag)
+                Dim RequestedAwcTag As IAWCTag = CType(WTR.TagData, RenleTro.CabineTRACK.AWC.IAWCTag)
 
                 ' If the read tag's EPCData is not an IAWCTag, WTR.TagData is written unchanged.
-                If IAwcTagToWrite IsNot Nothing Then
+                If ReadAwcTag IsNot Nothing Then
                     ' A tag that already holds the requested EPC, IsNewTagData8 and LastWaxType
                     ' counts as already encoded. Its write and verify flags are set, so IsSuccess
                     ' is True and ProcessWriteTag skips the write. In every other case the
                     ' requested EPC is copied into the read tag's encoding with
                     ' ProcessCodes.ReWrite, and that encoding becomes the data to write.
-                    If (String.Compare(IAwcTagToWrite.EPCData, IAWCTagWTR.EPCData, True) <> 0) _
-                        OrElse (Not IAwcTagToWrite.IsNewTagData8 OrElse IAwcTagToWrite.PC_sProcessCode <> ProcessCodes.LastWaxType) Then
-                        IAwcTagToWrite.SetEPCData(IAWCTagWTR.EPCData)
-                        IAwcTagToWrite.PC_sProcessCode = ProcessCodes.ReWrite
+                    If (String.Compare(ReadAwcTag.EPCData, RequestedAwcTag.EPCData, True) <> 0) _
+                        OrElse (Not ReadAwcTag.IsNewTagData8 OrElse ReadAwcTag.PC_sProcessCode <> ProcessCodes.LastWaxType) Then
+                        ReadAwcTag.SetEPCData(RequestedAwcTag.EPCData)
+                        ReadAwcTag.PC_sProcessCode = ProcessCodes.ReWrite
                         WTR.ReWrite = True
-                        WTR.TagData = CType(IAwcTagToWrite, RenleTro.RFID.EPCglobal.TDS.EPCEncoding)
+                        WTR.TagData = CType(ReadAwcTag, RenleTro.RFID.EPCglobal.TDS.EPCEncoding)
                     Else
                         WTR.ErrorMsg = ""
                         WTR.WriteSuccess = True
                         WTR.Verified = True
                         WTR.ReWrite = True
-                        WTR.TagData = CType(IAwcTagToWrite, RenleTro.RFID.EPCglobal.TDS.EPCEncoding)
+                        WTR.TagData = CType(ReadAwcTag, RenleTro.RFID.EPCglobal.TDS.EPCEncoding)
                         rVal = True
                         Return rVal
                     End If
@@ -1069,10 +1068,10 @@ Public Class M5eControl
 
             ' The filter matches the tag's current EPC from bit 0x20 (32), the first EPC word
             ' after CRC and PC, so only the tag just read is written.
-            Dim mdf As SelectFilter = RenleTro.RFID.ThingMagic.SelectFilter.CreateEpcMatchFilter(SelectContents.EpcExtended, True, False, &H20, 6S, WTR.TagToEncode.EPCBits)
+            Dim TagFilter As SelectFilter = RenleTro.RFID.ThingMagic.SelectFilter.CreateEpcMatchFilter(SelectContents.EpcExtended, True, False, &H20, 6S, WTR.TagToEncode.EPCBits)
             ' Word address 2 in the EPC bank is bit 32, so CRC (word 0) and PC (word 1) are not
             ' touched. The tag operation times out after 500 ms.
-            rVal = Me.mMercuryComm.ExecuteTagOp(CUInt(AntennaSelection.IANT_ALL), C1G2.MemoryBank.EPC, &H2, mdf, WTR.TagData.EPCWords, 500)
+            rVal = Me.mMercuryComm.ExecuteTagOp(CUInt(AntennaSelection.IANT_ALL), C1G2.MemoryBank.EPC, &H2, TagFilter, WTR.TagData.EPCWords, 500)
             If (rVal) Then
                 WTR.WriteSuccess = True
                 ' The buffer is cleared so that the re-read reports only the tag's state after the

@@ -72,7 +72,7 @@ Partial Public Class frmMain
             lblTagData.Text = String.Format("More than 2 tags detected ({0}). Only one log file and bag of boxes should be detected at a time.", tags.Count)
             labelColor = Color.Red
         ElseIf tags.Count = 2 Then
-            Dim firstTag As RFIDTag = tags.GetTagByAntennaPort(1)
+            Dim firstTag As RFIDTag = tags.GetTagByAntennaPort(Antennas.IANT_1)
 
 
             ' A pair whose first tag has not been seen before adds 2 to a counter; a pair whose

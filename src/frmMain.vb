@@ -92,7 +92,7 @@ Partial Public Class frmMain
         AddHandler _readerControl.StatusChange, AddressOf OnRfidStatusChanged
         AddHandler _readerControl.RFIDTagsRead, AddressOf OnRfidTagsRead
         _readerControl.ComPort = App.Configuration.ReaderPort
-        _readerControl.Antenna = Antennas.Antenna1
+        _readerControl.Antenna = Antennas.IANT_1
         _readerControl.TxPower = App.Configuration.Reader
         _readerControl.Start()
 

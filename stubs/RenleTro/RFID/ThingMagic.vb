@@ -10,8 +10,6 @@ Namespace RenleTro.RFID.ThingMagic
         IANT_2 = 2
         IANT_3 = 3
         IANT_4 = 4
-        ''' <summary>The program's second name for port 1.</summary>
-        Antenna1 = IANT_1
     End Enum
 
     ''' <summary>Ports a tag operation uses: one port number, or all ports.</summary>
