@@ -4,8 +4,7 @@
 Friend Enum PrintingLevel
     Done
     ''' <summary>Running: the next label goes out after each confirmed tag.</summary>
-    PartCountGate
-    Misc = PartCountGate
+    Misc
     ''' <summary>On hold until the run is resumed.</summary>
     Carton
     NoPrint

@@ -7,7 +7,6 @@ Friend Enum RunModes
     LabelSetup
     ''' <summary>Label mode: the reader pairs the tags it sees.</summary>
     Pairing
-    LabelPrinting = Pairing
     ReprintSetup
     Reprinting
     Clearing

@@ -40,9 +40,9 @@ Partial Public Class frmMain
                 ' count.
                 lblPrintingLabels.Text = String.Format(My.Settings.StatusList_LabelsPrintedQt, _printRun.PrintedQty + 1,
                                                      _printRun.PrintQuantity)
-                ' In the PartCountGate level each confirmed tag triggers the next label, so a
+                ' At the Misc level each confirmed tag triggers the next label, so a
                 ' label is only sent after the one before it is verified.
-                If (_printingLevel = PrintingLevel.PartCountGate) Then
+                If (_printingLevel = PrintingLevel.Misc) Then
                     SendPrintJob()
                 End If
             Else

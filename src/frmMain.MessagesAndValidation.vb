@@ -234,7 +234,7 @@ Partial Public Class frmMain
             lblValidatePassCount.Text = _passCount.ToString()
             lblValidateFailCount.Text = _failCount.ToString()
 
-            SetRunMode(RunModes.LabelPrinting)
+            SetRunMode(RunModes.Pairing)
 
             txtValidateItemNumber.Enabled = False
             btnValidateTagsStartStop.Visible = False
