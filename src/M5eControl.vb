@@ -36,7 +36,7 @@ Public Class M5eControl
     Protected mGen2StartingQ As Byte
     Protected mGen2Session As C1G2.Session
     Protected mGen2Target As C1G2.Target
-    Protected mTagToWrite As String
+    Protected mTagToKill As String
     Protected mWriteTagReq As WriteTagRequest
     Protected mEventQueue As BlockingQueue(Of CtrlEvent)
     Protected mCurrentState As CtrlState
@@ -531,7 +531,7 @@ Public Class M5eControl
                             Case 5 ' mKillTagEvent
                                 Dim ErrorMsg As String = Nothing
                                 Dim TagData() As UInt16 = Nothing
-                                If (ProcessReWriteTag(mTagToWrite, TagData, ErrorMsg)) Then
+                                If (ProcessReWriteTag(mTagToKill, TagData, ErrorMsg)) Then
                                     mEventQueue.Enqueue(New CtrlEvent(CtrlEventId.TagKilled, TagData))
                                 Else
                                     mEventQueue.Enqueue(New CtrlEvent(CtrlEventId.TagKillFailed, ErrorMsg))
@@ -614,7 +614,7 @@ Public Class M5eControl
                 mProcessTimeOutTimer.Change(mProcessTimeOut_ms, Timeout.Infinite)
 
             Case CtrlEventId.KillTagStart
-                mTagToWrite = DirectCast(CtrlEvent.Data, String)
+                mTagToKill = DirectCast(CtrlEvent.Data, String)
                 mIsIdle = False
                 SetState(CtrlState.KillingTag)
                 ApplyHardwareParameters()

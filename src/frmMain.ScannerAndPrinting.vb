@@ -178,11 +178,11 @@ Partial Public Class frmMain
         ApplyPrintingState(sender IsNot FullPrintAgainCheck OrElse FullPrintAgainCheck.Checked)
     End Sub
 
-    Private Sub ApplyPrintingState(ByVal isChecked As Boolean)
+    Private Sub ApplyPrintingState(ByVal clearItem As Boolean)
         ' Setting Done makes the toggle button inert until the next print run.
         _printingLevel = PrintingLevel.Done
         btnPrintCancel.Enabled = False
-        If isChecked Then
+        If clearItem Then
             txtPrintItemNumber.Text = Nothing
             txtComputerBarcode.Text = Nothing
         Else
