@@ -225,8 +225,7 @@ Partial Public Class frmMain
         If _runMode = RunModes.LabelSetup Then
 
             _validationItemNumber = txtValidateItemNumber.Text
-            ' Both label counters restart at 0 and the pending list is emptied for each new
-            ' source.
+            ' Both counts restart at 0 and the counted tags are emptied for each new item.
             _passCount = 0
             _failCount = 0
             _countedTags.Clear()
